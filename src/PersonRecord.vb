@@ -1,0 +1,6 @@
+Public Class PersonRecord
+
+Public _name As String
+Public _age As Integer
+
+End Class
