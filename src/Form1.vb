@@ -82,10 +82,6 @@ Partial Public Class Form1
     Private oHeights(), oWidths(), oTops(), oLefts() As Integer
     Private toHeights(), toWidths(), toTops(), toLefts() As Integer
     Private numControls As Integer
-    Private widthChange As Integer
-    Private heightMin As Integer
-    Private widthMin As Integer
-    Private heightMinChoice As Integer
     Private owidth As Integer
     Private _originalHeight As Integer
     ''' <summary>

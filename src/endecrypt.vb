@@ -8,7 +8,7 @@ Module endecrypt
     ' Define the required encryption key and IV. 
     Private key() As Byte
     Private iv() As Byte
-    Public TripleDes As New TripleDESCng
+    Public TripleDes As TripleDES = TripleDES.Create()
 
     Public Function encrypt(ByRef decryptedText As String) As String
         Dim plainBytes() As Byte

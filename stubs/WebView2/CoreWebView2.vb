@@ -1,0 +1,25 @@
+' Stand-in for Microsoft.Web.WebView2.Core: the members that the project calls. With no script
+' engine, ExecuteScriptAsync writes each script to standard output on one line and returns "null".
+Namespace Microsoft.Web.WebView2.Core
+    Public Class CoreWebView2
+        Public Function ExecuteScriptAsync(javaScript As String) As Threading.Tasks.Task(Of String)
+            Console.WriteLine("ExecuteScript: " & javaScript)
+            Return Threading.Tasks.Task.FromResult("null")
+        End Function
+    End Class
+
+    Public Class CoreWebView2SourceChangedEventArgs
+        Inherits EventArgs
+    End Class
+
+    Public Class CoreWebView2WebMessageReceivedEventArgs
+        Inherits EventArgs
+
+        Public Sub New(json As String)
+            WebMessageAsJson = json
+        End Sub
+
+        Public ReadOnly Property WebMessageAsJson As String
+        Public ReadOnly Property AdditionalObjects As IReadOnlyList(Of Object) = New List(Of Object)()
+    End Class
+End Namespace
