@@ -1,9 +1,10 @@
 ' Stand-in for Microsoft.Web.WebView2.Core: the members that the project calls. With no script
-' engine, ExecuteScriptAsync writes each script to standard output on one line and returns "null".
+' engine, ExecuteScriptAsync writes each script to standard output on one line (line breaks as \r
+' and \n) and returns "null".
 Namespace Microsoft.Web.WebView2.Core
     Public Class CoreWebView2
         Public Function ExecuteScriptAsync(javaScript As String) As Threading.Tasks.Task(Of String)
-            Console.WriteLine("ExecuteScript: " & javaScript)
+            Console.WriteLine("ExecuteScript: " & javaScript.Replace(vbCr, "\r").Replace(vbLf, "\n"))
             Return Threading.Tasks.Task.FromResult("null")
         End Function
     End Class

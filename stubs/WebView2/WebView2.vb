@@ -46,12 +46,23 @@ Namespace Microsoft.Web.WebView2.WinForms
                 _source = value
                 If _CoreWebView2 Is Nothing Then _CoreWebView2 = New CoreWebView2()
                 pageText.Text = page
-                RaiseEvent SourceChanged(Me, New CoreWebView2SourceChangedEventArgs())
+                Raise(Sub() RaiseEvent SourceChanged(Me, New CoreWebView2SourceChangedEventArgs()))
                 For Each m As Match In Regex.Matches(page, "chrome\.webview\.postMessage\(\s*(""(?:[^""\\]|\\.)*"")\s*\)")
-                    RaiseEvent WebMessageReceived(Me, New CoreWebView2WebMessageReceivedEventArgs(m.Groups(1).Value))
+                    Raise(Sub() RaiseEvent WebMessageReceived(Me, New CoreWebView2WebMessageReceivedEventArgs(m.Groups(1).Value)))
                 Next
             End Set
         End Property
+
+        ' As with the real control, whose events come through the browser runtime, a handler's
+        ' exception goes back to the browser and the page's later events still arrive; it is
+        ' written to standard error here.
+        Private Sub Raise(handler As Action)
+            Try
+                handler()
+            Catch ex As Exception
+                Console.Error.WriteLine("WebView2 event handler failed: " & ex.Message)
+            End Try
+        End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
