@@ -22,6 +22,13 @@ Public Module UI
         Messages.Clear()
         Answers.Clear()
         OnShown.Clear()
+        ' the program's module state, as it is at its start
+        params = Nothing
+        essayAnswers = Nothing
+        onfocusRTF = Nothing
+        currentPage = ""
+        previousPage = ""
+        evaluationCopy = True
         Dim t As New Thread(Sub()
                                 Dim timer As New Windows.Forms.Timer With {.Interval = 20}
                                 AddHandler timer.Tick, AddressOf Answer
@@ -119,14 +126,27 @@ Public Module UI
         main.gotoButton.PerformClick()
     End Sub
 
+    ''' <summary>A message that the open page posts later, with no new navigation.</summary>
+    Public Sub Post(main As Form1, message As String)
+        main.OnWebMessageReceived(main.WebView21, New Microsoft.Web.WebView2.Core.CoreWebView2WebMessageReceivedEventArgs("""" & message & """"))
+    End Sub
+
     ''' <summary>RTF for a line of text, compressed by the program's own RTFCompress.</summary>
     Public Function C(text As String) As String
         Return RTFCompress("{\rtf1\ansi\deff0{\fonttbl{\f0\fnil Times New Roman;}}\viewkind4\uc1\pard\f0\fs20 " & text & "\par}")
     End Function
 
-    ''' <summary>Fields joined with the escape text that a page's JSON message carries.</summary>
+    ''' <summary>The separators as a page's JSON message carries them: escape text.</summary>
+    Public Const GS As String = "\u001d", RSx As String = "\u001e", ESC As String = "\u001b"
+
+    ''' <summary>Fields joined with a separator.</summary>
     Public Function J(separator As String, ParamArray fields() As String) As String
         Return String.Join(separator, fields)
+    End Function
+
+    ''' <summary>The names of the tabs on show.</summary>
+    Public Function Tabs(main As Form1) As String
+        Return String.Join(",", main.TabControl1.TabPages.Cast(Of TabPage).Select(Function(t) t.Name))
     End Function
 
     ''' <summary>Runs click and returns the scripts that reached ExecuteScriptAsync.</summary>
