@@ -485,6 +485,7 @@ Partial Public Class Form1
                 Me.TabControl1.TabPages.Insert(0, Me.TabPicture)
                 currentPage = programPage
                 Me.saveAsButton.Visible = False
+                Me.saveButton.Visible = True
 
             Case "markAssignments2"
                 Me.TabControl1.TabPages.Clear()
@@ -495,6 +496,7 @@ Partial Public Class Form1
                 Me.uploadAnswerButton.Visible = False
                 Me.saveAsButton.Visible = False
                 currentPage = programPage
+                Me.saveButton.Visible = True
             ' This case does not update currentPage.
             Case "seeAssignmentMark"
                 Me.TabControl1.TabPages.Clear()
