@@ -147,6 +147,8 @@ Module format_Module
                 resetFormat(onFocusRTF)
             ElseIf sender.name = "undoButton" Then
                 onFocusRTF.Undo()
+            ElseIf sender.name = "clearButton" Then
+                onFocusRTF.Clear()
 
             End If
         End If

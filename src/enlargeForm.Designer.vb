@@ -124,7 +124,7 @@ Partial Class enlargeForm
         '
         Me.copyButton.Image = CType(resources.GetObject("copyButton.Image"), System.Drawing.Image)
         Me.copyButton.Location = New System.Drawing.Point(187, 3)
-        Me.copyButton.Name = "copyButton"
+        Me.copyButton.Name = "CopyButton"
         Me.copyButton.Size = New System.Drawing.Size(25, 27)
         Me.copyButton.TabIndex = 4
         Me.ToolTip1.SetToolTip(Me.copyButton, "Copy")
@@ -192,7 +192,6 @@ Partial Class enlargeForm
         Me.ViewMinusButton.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.ToolTip1.SetToolTip(Me.ViewMinusButton, "Reduce the font size of the displayed text")
         Me.ViewMinusButton.UseVisualStyleBackColor = True
-        Me.ViewMinusButton.Visible = False
         '
         'viewPlusButton
         '
@@ -206,7 +205,6 @@ Partial Class enlargeForm
         Me.viewPlusButton.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.ToolTip1.SetToolTip(Me.viewPlusButton, "Enlarge the displayed text")
         Me.viewPlusButton.UseVisualStyleBackColor = True
-        Me.viewPlusButton.Visible = False
         '
         'enlargeForm
         '
