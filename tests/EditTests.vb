@@ -162,4 +162,155 @@ Public Class EditTests
                 Assert.Equal(9.0F, size())
             End Sub)
     End Sub
+
+    Private Shared Function Boxes(panel As Panel) As RichTextBox()
+        Return panel.Controls.OfType(Of RichTextBox).OrderBy(Function(b) b.Top).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub SortButtonsSortTheOptionsKeepingTheirFormat()
+        Run(Sub()
+                Dim main = OpenMain()
+                ShowPage(main, "inputItem", "inputItem##4:4:5#setUp")
+                Dim options = Boxes(main.RtypeOptionsPanel)
+                options(0).Text = "Intro"
+                For i = 1 To 5
+                    options(i).Text = {"pear", "apple", "fig", "kiwi", "date"}(i - 1)
+                Next
+                options(1).SelectAll()
+                options(1).SelectionColor = Color.Red
+                main.RtypeSortButton.PerformClick()
+                Assert.Equal({"Intro", "apple", "date", "fig", "kiwi", "pear"}, options.Select(Function(b) b.Text.TrimEnd()))
+                options(5).Select(0, 1)
+                Assert.Equal(Color.Red.ToArgb(), options(5).SelectionColor.ToArgb())
+                ShowPage(main, "inputItem", "inputItem##1:1:3#setUp")
+                main.ATypeOptionsRTF1.Text = "b"
+                main.ATypeOptionsRTF2.Text = "c"
+                Boxes(main.ATypeOptionsPanel)(3).Text = "a"
+                main.TabControl1.SelectedTab = main.TabATypeB
+                main.AtypeSortButton.PerformClick()
+                Assert.Equal({"a", "b", "c"}, Boxes(main.ATypeOptionsPanel).Skip(1).Select(Function(b) b.Text.TrimEnd()))
+                ShowPage(main, "inputOptions", "inputOptions#6#0#setUp")
+                main.optionsRTF1.Text = "z"
+                main.optionsRTF2.Text = "y"
+                main.sortCmd.PerformClick()
+                Assert.Equal({"", "", "", "", "y", "z"}, Boxes(main.optionsPanel).Skip(1).Select(Function(b) b.Text.TrimEnd()))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OptionCountCombosAddAndRemoveOptions()
+        Run(Sub()
+                Dim main = OpenMain()
+                ShowPage(main, "inputItem", "inputItem##1:1:3#setUp")
+                main.ATypeParamCombo.SelectedIndex = 2
+                Assert.Equal(6, Boxes(main.ATypeOptionsPanel).Length)
+                Assert.Equal("A,B,C,D,E", String.Join(",", main.ATypeAnswerList.Items.Cast(Of Object)))
+                Assert.Contains(main.ATypeOptionsPanel.Controls.OfType(Of Label), Function(l) l.Text = "E")
+                main.ATypeParamCombo.SelectedIndex = 0
+                Assert.Equal(4, Boxes(main.ATypeOptionsPanel).Length)
+                Assert.Equal("A,B,C", String.Join(",", main.ATypeAnswerList.Items.Cast(Of Object)))
+                ShowPage(main, "inputItem", "inputItem##4:4:5#setUp")
+                main.RTypeParamCombo.SelectedIndex = 3
+                Assert.Equal(9, Boxes(main.RtypeOptionsPanel).Length)
+                Assert.Equal(8, main.RtypeAnswerList.Items.Count)
+                ShowPage(main, "inputOptions", "inputOptions#6#0#setUp")
+                main.OptionsTypeParamCombo.SelectedIndex = 1
+                Assert.Equal(8, Boxes(main.optionsPanel).Length)
+                main.OptionsTypeParamCombo.SelectedIndex = 0
+                Assert.Equal(7, Boxes(main.optionsPanel).Length)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ImportTemplateIntoTheClickedBoxAfterYes()
+        Run(Sub()
+                Dim main = OpenMain()
+                ShowPage(main, "inputItem", "inputItem##1:1:3#setUp", "inputItem#" & J(GS, "3", C("Template text"), C("")) & "#0#displayTemplate_JS")
+                main.importTemplateButton.PerformClick()
+                Assert.StartsWith("No rtf box selected.", Messages.Last())
+                ClickBox(main.ATypeQuestionRTF)
+                Answers.Enqueue(DialogResult.No)
+                main.importTemplateButton.PerformClick()
+                Assert.Equal("", main.ATypeQuestionRTF.Text)
+                main.importTemplateButton.PerformClick()
+                Assert.Contains("Template text", main.ATypeQuestionRTF.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ImportScenarioAndOptionsIntoAnItem()
+        Run(Sub()
+                Dim main = OpenMain()
+                ShowPage(main, "inputItem", "inputItem##8:8:5#setUp", "inputItem#Item ID: 42#0#setItemID",
+                         "inputItem#" & J(ESC, "Scenario ID: 9", C("A river."), C("")) & "#0#displayScenario_JS",
+                         "inputItem#" & J(GS, "Options ID: 5", J(RSx, C("Intro"), C("o1"), C("o2"), C("o3"), C("o4"), C("o5"), C("o6")), C("Lead-in."), C(""), "6", "0") & "#0#setOptions")
+                main.TabControl1.SelectedTab = main.TabScenario
+                main.importScenario.PerformClick()
+                Assert.Contains("A river.", main.ATypeScenarioRTF.Text)
+                Assert.True(main.ATypeScenarioRTF.ReadOnly)
+                main.TabControl1.SelectedTab = main.TabOptions
+                main.leadInCombo.SelectedIndex = 0
+                main.importOptions.PerformClick()
+                Assert.Equal({"Item ID: 42", "Scenario ID: 9", "Options ID: 5"}, main.itemLabel.Text.Split(ChrW(30)))
+                Assert.Equal({"Intro", "o1", "o2", "o3", "o4", "o5", "o6"}, Boxes(main.ATypeOptionsPanel).Select(Function(b) b.Text.TrimEnd()))
+                Assert.Contains("Lead-in.", main.ATypeQuestionRTF.Text)
+                Answers.Enqueue(DialogResult.Yes)
+                main.TabControl1.SelectedTab = main.TabATypeB
+                main.clearAOptionsSetButton.PerformClick()
+                Assert.Equal({"Item ID: 42", "Scenario ID: 9"}, main.itemLabel.Text.Split(ChrW(30)))
+                Assert.All(Boxes(main.ATypeOptionsPanel), Sub(b) Assert.Equal("", b.Text))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ImportOptionsIntoAnRTypeItemAndClearThem()
+        Run(Sub()
+                Dim main = OpenMain()
+                ShowPage(main, "inputItem", "inputItem##4:4:5#setUp", "inputItem#Item ID: 43#0#setItemID",
+                         "inputItem#" & J(GS, "Options ID: 6", J(RSx, C("Intro"), C("o1"), C("o2"), C("o3"), C("o4"), C("o5"), C("o6"), C("o7")), C(""), C(""), "7", "1") & "#0#setOptions")
+                main.TabControl1.SelectedTab = main.TabOptions
+                main.importOptions.PerformClick()
+                Assert.Equal({"Item ID: 43", "Options ID: 6"}, main.itemLabel.Text.Split(ChrW(30)))
+                Assert.Equal(8, Boxes(main.RtypeOptionsPanel).Length)
+                Assert.Equal("o7", Boxes(main.RtypeOptionsPanel)(7).Text.TrimEnd())
+                Answers.Enqueue(DialogResult.No)
+                main.TabControl1.SelectedTab = main.TabRTypeA
+                main.clearROptionsSetButton.PerformClick()
+                Assert.Equal("o7", Boxes(main.RtypeOptionsPanel)(7).Text.TrimEnd())
+                main.clearROptionsSetButton.PerformClick()
+                Assert.Equal("Item ID: 43", main.itemLabel.Text)
+                Assert.Equal("", Boxes(main.RtypeOptionsPanel)(7).Text)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ResizeButtonsStayWithinTheirLimits()
+        Run(Sub()
+                Dim main = OpenMain()
+                Dim height = main.Height, width = main.Width
+                For i = 1 To 20
+                    main.moveDown.PerformClick()
+                    main.moveRightButton.PerformClick()
+                Next
+                Assert.Equal(height + 14 * 25, main.Height)
+                Assert.Equal(width + 5 * 35, main.Width)
+                For i = 1 To 40
+                    main.moveUp.PerformClick()
+                    main.moveLeftButton.PerformClick()
+                Next
+                Assert.Equal(height - 4 * 25, main.Height)
+                Assert.Equal(width - 35, main.Width)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PictureClearEmptiesThePhoto()
+        Run(Sub()
+                Dim main = OpenMain()
+                ShowPage(main, "register", "register#" & C("[photo]") & "#0#setPhoto")
+                main.removePicButton.PerformClick()
+                Assert.Equal("", main.pictureRTF.Text)
+            End Sub)
+    End Sub
 End Class
