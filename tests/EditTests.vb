@@ -163,10 +163,6 @@ Public Class EditTests
             End Sub)
     End Sub
 
-    Private Shared Function Boxes(panel As Panel) As RichTextBox()
-        Return panel.Controls.OfType(Of RichTextBox).OrderBy(Function(b) b.Top).ToArray()
-    End Function
-
     <Fact>
     Public Sub SortButtonsSortTheOptionsKeepingTheirFormat()
         Run(Sub()

@@ -8,10 +8,6 @@ Public Class MessageTests
         Return boxes.Select(Function(b) b.Text.Trim()).ToArray()
     End Function
 
-    Private Shared Function Boxes(panel As Panel) As RichTextBox()
-        Return panel.Controls.OfType(Of RichTextBox).OrderBy(Function(b) b.Top).ToArray()
-    End Function
-
     <Fact>
     Public Sub InputOptionsTakesTheCountFromSetUpAndShowsTheSet()
         Run(Sub()

@@ -144,6 +144,11 @@ Public Module UI
         Return String.Join(separator, fields)
     End Function
 
+    ''' <summary>A panel's option boxes, top to bottom.</summary>
+    Public Function Boxes(panel As Panel) As RichTextBox()
+        Return panel.Controls.OfType(Of RichTextBox).OrderBy(Function(b) b.Top).ToArray()
+    End Function
+
     ''' <summary>The names of the tabs on show.</summary>
     Public Function Tabs(main As Form1) As String
         Return String.Join(",", main.TabControl1.TabPages.Cast(Of TabPage).Select(Function(t) t.Name))
