@@ -29,7 +29,7 @@ Public Class AdminFormTests
                                        End Sub
                 login.adminPasswordText.Text = "boss"
                 login.adminLoginButton.PerformClick()
-            End Sub)
+            End Sub, keepProfile:=True)
         Run(Sub()
                 Dim login = StartLogin()
                 login.loginPWText.Text = "newpass"

@@ -17,7 +17,7 @@ Public Module UI
     Public DialogColor As Color
     Public ReadOnly PageDir As String = Path.Combine(Path.GetTempPath(), "velneTroPages")
 
-    Public Sub Run(body As Action)
+    Public Sub Run(body As Action, Optional keepProfile As Boolean = False)
         Dim failure As Exception = Nothing
         Messages.Clear()
         Answers.Clear()
@@ -47,6 +47,8 @@ Public Module UI
         t.SetApartmentState(ApartmentState.STA)
         t.Start()
         t.Join()
+        ' the profile is written beside the test host; it goes once the test is done with it
+        If Not keepProfile Then File.Delete(ProfilePath)
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
