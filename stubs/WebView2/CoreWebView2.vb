@@ -1,6 +1,6 @@
-' Stand-in for Microsoft.Web.WebView2.Core: the members that the project calls. With no script
-' engine, ExecuteScriptAsync writes each script to standard output on one line (line breaks as \r
-' and \n) and returns "null".
+' Stand-in for Microsoft.Web.WebView2.Core, whose real browser core needs Edge's WebView2 runtime
+' on Windows: the members that the project calls. With no script engine, ExecuteScriptAsync writes
+' each script to standard output on one line (line breaks as \r and \n) and returns "null".
 Namespace Microsoft.Web.WebView2.Core
     Public Class CoreWebView2
         Public Function ExecuteScriptAsync(javaScript As String) As Threading.Tasks.Task(Of String)
