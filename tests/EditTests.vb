@@ -9,7 +9,7 @@ Public Class EditTests
 
     Private Shared Function OpenScenario() As Form1
         Dim main = OpenMain()
-        ShowPage(main, "inputScenario", "inputScenario#" & J(GS, C(""), C(""), "Scenario ID: 7", "") & "#0#displayScenario")
+        ShowPage(main, "inputScenario", "inputScenario#" & String.Join(GS, C(""), C(""), "Scenario ID: 7", "") & "#0#displayScenario")
         main.scenarioRTF.Text = "Hello world"
         main.scenarioRTF.SelectAll()
         Return main
@@ -77,7 +77,7 @@ Public Class EditTests
                 ClickBox(main.scenarioRTF)
                 main.clearButton.PerformClick()
                 Assert.Equal("", main.scenarioRTF.Text)
-                ShowPage(main, "inputItem", "inputItem##1:1:3#setUp", "inputItem#" & J(GS, "1", "1", "3", "Item ID: 42", "7", "5", C("A farm."), C("Q"), "0", J(RSx, C(""), C("a"), C("b"), C("c")), C(""), C(""), "1") & "#0#loadItem")
+                ShowPage(main, "inputItem", "inputItem##1:1:3#setUp", "inputItem#" & String.Join(GS, "1", "1", "3", "Item ID: 42", "7", "5", C("A farm."), C("Q"), "0", String.Join(RSx, C(""), C("a"), C("b"), C("c")), C(""), C(""), "1") & "#0#loadItem")
                 ClickBox(main.ATypeOptionsRTF1)
                 main.clearButton.PerformClick()
                 Assert.Equal("To clear imported option set, you need to use clear button on Options Panel", Messages.Last())
@@ -118,7 +118,7 @@ Public Class EditTests
     Public Sub EnlargeShowsAReadOnlyBoxWithoutTheToolbarAndZooms()
         Run(Sub()
                 Dim main = OpenMain()
-                ShowPage(main, "searchScenario", "searchScenario#" & J(ESC, "Scenario ID: 9", C("A river."), C(""), "") & "#0#searchScenario_JS")
+                ShowPage(main, "searchScenario", "searchScenario#" & String.Join(ESC, "Scenario ID: 9", C("A river."), C(""), "") & "#0#searchScenario_JS")
                 main.editPanel.Visible = True
                 ClickBox(main.scenarioRTF)
                 Dim sizes As New List(Of Single), toolbar, locked As Boolean
@@ -150,7 +150,7 @@ Public Class EditTests
     Public Sub ZoomOnThePreview()
         Run(Sub()
                 Dim main = OpenMain()
-                ShowPage(main, "searchByID", "searchByID#" & J(GS, "42", C(""), C("Question"), J(RSx, C(""), C("a")), "1", "1", "ItemID: 42", "") & "#0#displayItem8")
+                ShowPage(main, "searchByID", "searchByID#" & String.Join(GS, "42", C(""), C("Question"), String.Join(RSx, C(""), C("a")), "1", "1", "ItemID: 42", "") & "#0#displayItem8")
                 Dim size = Function()
                                main.itemRtf.Select(main.itemRtf.Text.IndexOf("Question"), 1)
                                Return main.itemRtf.SelectionFont.Size
@@ -176,7 +176,7 @@ Public Class EditTests
                 options(1).SelectAll()
                 options(1).SelectionColor = Color.Red
                 main.RtypeSortButton.PerformClick()
-                Assert.Equal({"Intro", "apple", "date", "fig", "kiwi", "pear"}, options.Select(Function(b) b.Text.TrimEnd()))
+                Assert.Equal({"Intro", "apple", "date", "fig", "kiwi", "pear"}, Texts(options))
                 options(5).Select(0, 1)
                 Assert.Equal(Color.Red.ToArgb(), options(5).SelectionColor.ToArgb())
                 ShowPage(main, "inputItem", "inputItem##1:1:3#setUp")
@@ -185,12 +185,12 @@ Public Class EditTests
                 Boxes(main.ATypeOptionsPanel)(3).Text = "a"
                 main.TabControl1.SelectedTab = main.TabATypeB
                 main.AtypeSortButton.PerformClick()
-                Assert.Equal({"a", "b", "c"}, Boxes(main.ATypeOptionsPanel).Skip(1).Select(Function(b) b.Text.TrimEnd()))
+                Assert.Equal({"a", "b", "c"}, Texts(Boxes(main.ATypeOptionsPanel).Skip(1)))
                 ShowPage(main, "inputOptions", "inputOptions#6#0#setUp")
                 main.optionsRTF1.Text = "z"
                 main.optionsRTF2.Text = "y"
                 main.sortCmd.PerformClick()
-                Assert.Equal({"", "", "", "", "y", "z"}, Boxes(main.optionsPanel).Skip(1).Select(Function(b) b.Text.TrimEnd()))
+                Assert.Equal({"", "", "", "", "y", "z"}, Texts(Boxes(main.optionsPanel).Skip(1)))
             End Sub)
     End Sub
 
@@ -222,7 +222,7 @@ Public Class EditTests
     Public Sub ImportTemplateIntoTheClickedBoxAfterYes()
         Run(Sub()
                 Dim main = OpenMain()
-                ShowPage(main, "inputItem", "inputItem##1:1:3#setUp", "inputItem#" & J(GS, "3", C("Template text"), C("")) & "#0#displayTemplate_JS")
+                ShowPage(main, "inputItem", "inputItem##1:1:3#setUp", "inputItem#" & String.Join(GS, "3", C("Template text"), C("")) & "#0#displayTemplate_JS")
                 main.importTemplateButton.PerformClick()
                 Assert.StartsWith("No rtf box selected.", Messages.Last())
                 ClickBox(main.ATypeQuestionRTF)
@@ -239,8 +239,8 @@ Public Class EditTests
         Run(Sub()
                 Dim main = OpenMain()
                 ShowPage(main, "inputItem", "inputItem##8:8:5#setUp", "inputItem#Item ID: 42#0#setItemID",
-                         "inputItem#" & J(ESC, "Scenario ID: 9", C("A river."), C("")) & "#0#displayScenario_JS",
-                         "inputItem#" & J(GS, "Options ID: 5", J(RSx, C("Intro"), C("o1"), C("o2"), C("o3"), C("o4"), C("o5"), C("o6")), C("Lead-in."), C(""), "6", "0") & "#0#setOptions")
+                         "inputItem#" & String.Join(ESC, "Scenario ID: 9", C("A river."), C("")) & "#0#displayScenario_JS",
+                         "inputItem#" & String.Join(GS, "Options ID: 5", String.Join(RSx, C("Intro"), C("o1"), C("o2"), C("o3"), C("o4"), C("o5"), C("o6")), C("Lead-in."), C(""), "6", "0") & "#0#setOptions")
                 main.TabControl1.SelectedTab = main.TabScenario
                 main.importScenario.PerformClick()
                 Assert.Contains("A river.", main.ATypeScenarioRTF.Text)
@@ -249,7 +249,7 @@ Public Class EditTests
                 main.leadInCombo.SelectedIndex = 0
                 main.importOptions.PerformClick()
                 Assert.Equal({"Item ID: 42", "Scenario ID: 9", "Options ID: 5"}, main.itemLabel.Text.Split(ChrW(30)))
-                Assert.Equal({"Intro", "o1", "o2", "o3", "o4", "o5", "o6"}, Boxes(main.ATypeOptionsPanel).Select(Function(b) b.Text.TrimEnd()))
+                Assert.Equal({"Intro", "o1", "o2", "o3", "o4", "o5", "o6"}, Texts(Boxes(main.ATypeOptionsPanel)))
                 Assert.Contains("Lead-in.", main.ATypeQuestionRTF.Text)
                 Answers.Enqueue(DialogResult.Yes)
                 main.TabControl1.SelectedTab = main.TabATypeB
@@ -264,7 +264,7 @@ Public Class EditTests
         Run(Sub()
                 Dim main = OpenMain()
                 ShowPage(main, "inputItem", "inputItem##4:4:5#setUp", "inputItem#Item ID: 43#0#setItemID",
-                         "inputItem#" & J(GS, "Options ID: 6", J(RSx, C("Intro"), C("o1"), C("o2"), C("o3"), C("o4"), C("o5"), C("o6"), C("o7")), C(""), C(""), "7", "1") & "#0#setOptions")
+                         "inputItem#" & String.Join(GS, "Options ID: 6", String.Join(RSx, C("Intro"), C("o1"), C("o2"), C("o3"), C("o4"), C("o5"), C("o6"), C("o7")), C(""), C(""), "7", "1") & "#0#setOptions")
                 main.TabControl1.SelectedTab = main.TabOptions
                 main.importOptions.PerformClick()
                 Assert.Equal({"Item ID: 43", "Options ID: 6"}, main.itemLabel.Text.Split(ChrW(30)))

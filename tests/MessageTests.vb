@@ -1,11 +1,7 @@
 ''' <summary>The messages that a page posts for option sets, templates, items, essays and photos.</summary>
 Public Class MessageTests
     Private Shared Function Options(count As Integer) As String
-        Return J(RSx, {C("Intro")}.Concat(Enumerable.Range(1, count).Select(Function(i) C("Option " & i))).ToArray())
-    End Function
-
-    Private Shared Function Texts(boxes As IEnumerable(Of RichTextBox)) As String()
-        Return boxes.Select(Function(b) b.Text.Trim()).ToArray()
+        Return String.Join(RSx, {C("Intro")}.Concat(Enumerable.Range(1, count).Select(Function(i) C("Option " & i))).ToArray())
     End Function
 
     <Fact>
@@ -13,7 +9,7 @@ Public Class MessageTests
         Run(Sub()
                 Dim main = OpenMain()
                 ShowPage(main, "inputOptions", "inputOptions#8#0#setUp",
-                         "inputOptions#" & J(GS, "Options ID: 5", Options(8), C("Which one?"), C("Background."), "8", "1") & "#0#displayOptions_JS")
+                         "inputOptions#" & String.Join(GS, "Options ID: 5", Options(8), C("Which one?"), C("Background."), "8", "1") & "#0#displayOptions_JS")
                 Assert.Equal("8 H", main.OptionsTypeParamCombo.Text)
                 Assert.Equal("Options ID: 5", main.itemLabel.Text)
                 Assert.Equal({"Intro", "Option 1", "Option 2", "Option 3", "Option 4", "Option 5", "Option 6", "Option 7", "Option 8"}, Texts(Boxes(main.optionsPanel)))
@@ -32,12 +28,12 @@ Public Class MessageTests
         Run(Sub()
                 Dim main = OpenMain()
                 ShowPage(main, "inputItem", "inputItem##1:1:3#setUp",
-                         "inputItem#" & J(GS, "Options ID: 5", Options(6), C("Lead-in."), C(""), "6", "0") & "#0#setOptions")
+                         "inputItem#" & String.Join(GS, "Options ID: 5", Options(6), C("Lead-in."), C(""), "6", "0") & "#0#setOptions")
                 Assert.Same(main.TabOptions, main.TabControl1.SelectedTab)
                 Assert.True(main.importOptions.Visible)
                 Assert.Equal("Options ID: 5", main.optionsLabel.Text)
                 Assert.True(main.optionsRTF1.ReadOnly And main.optionsQuestionrtf.ReadOnly)
-                ShowPage(main, "searchOptions", "searchOptions#" & J(GS, "Options ID: 6", Options(6), C("Lead-in."), C(""), "6", "1") & "#0#displayOptions_JS")
+                ShowPage(main, "searchOptions", "searchOptions#" & String.Join(GS, "Options ID: 6", Options(6), C("Lead-in."), C(""), "6", "1") & "#0#displayOptions_JS")
                 Assert.Equal("Options ID: 6", main.itemLabel.Text)
                 Assert.True(main.optionsRTF1.ReadOnly And main.optionsQuestionrtf.ReadOnly)
             End Sub)
@@ -47,14 +43,14 @@ Public Class MessageTests
     Public Sub DisplayTemplateShowsImportOnInputPagesOnly()
         Run(Sub()
                 Dim main = OpenMain()
-                ShowPage(main, "inputItem", "inputItem##1:1:3#setUp", "inputItem#" & J(GS, "3", C("Which is right?"), C("Lead-in.")) & "#0#displayTemplate_JS")
+                ShowPage(main, "inputItem", "inputItem##1:1:3#setUp", "inputItem#" & String.Join(GS, "3", C("Which is right?"), C("Lead-in.")) & "#0#displayTemplate_JS")
                 Assert.Equal("Template ID: 3", main.templateLabel.Text)
                 Assert.Contains("Which is right?", main.templateRTF.Text)
                 Assert.Same(main.TabTemplate, main.TabControl1.SelectedTab)
                 Assert.True(main.importTemplateButton.Visible)
-                ShowPage(main, "searchTemplate", "searchTemplate#" & J(GS, "4", C("Other."), C("")) & "#0#displayTemplate_JS")
+                ShowPage(main, "searchTemplate", "searchTemplate#" & String.Join(GS, "4", C("Other."), C("")) & "#0#displayTemplate_JS")
                 Assert.False(main.importTemplateButton.Visible)
-                ShowPage(main, "inputTemplate", "inputTemplate#" & J(GS, "4", C("Other."), C("")) & "#0#displayTemplate_JS", "inputTemplate###newTemplate")
+                ShowPage(main, "inputTemplate", "inputTemplate#" & String.Join(GS, "4", C("Other."), C("")) & "#0#displayTemplate_JS", "inputTemplate###newTemplate")
                 Assert.Equal({"Template ID:", "Template:", ""}, {main.itemLabel.Text, main.templateLabel.Text, main.templateRTF.Text})
             End Sub)
     End Sub
@@ -88,7 +84,7 @@ Public Class MessageTests
         Run(Sub()
                 Dim main = OpenMain()
                 ShowPage(main, "inputItem", "inputItem##1:1:4#setUp",
-                         "inputItem#" & J(GS, "1", "1", "4", "Item ID: 42", "7", "5", C("Tom has apples."), C("How many?"), "1", Options(4), C("Background."), C("Feedback."), "3") & "#0#loadItem")
+                         "inputItem#" & String.Join(GS, "1", "1", "4", "Item ID: 42", "7", "5", C("Tom has apples."), C("How many?"), "1", Options(4), C("Background."), C("Feedback."), "3") & "#0#loadItem")
                 Assert.Equal({"Item ID: 42", " Scenario ID: 7", " OptionsID:5"}, main.itemLabel.Text.Split(ChrW(30)))
                 Assert.Contains("Tom has apples.", main.ATypeScenarioRTF.Text)
                 Assert.True(main.ATypeScenarioRTF.ReadOnly And main.ATypeQuestionRTF.ReadOnly And main.ATypeOptionsRTF1.ReadOnly)
@@ -109,7 +105,7 @@ Public Class MessageTests
         Run(Sub()
                 Dim main = OpenMain()
                 ShowPage(main, "inputItem", "inputItem##4:4:6#setUp",
-                         "inputItem#" & J(GS, "4", "4", "6", "Item ID: 43", "0", "5", C(""), C("Pick one."), "0", Options(6), C(""), C(""), "2") & "#0#loadItem")
+                         "inputItem#" & String.Join(GS, "4", "4", "6", "Item ID: 43", "0", "5", C(""), C("Pick one."), "0", Options(6), C(""), C(""), "2") & "#0#loadItem")
                 Assert.Equal({"Item ID: 43", " OptionsID:5"}, main.itemLabel.Text.Split(ChrW(30)))
                 Assert.Equal("Options ID: 5", main.RTypeOptionsLabel.Text)
                 Assert.Equal({"Intro", "Option 1", "Option 2", "Option 3", "Option 4", "Option 5", "Option 6"}, Texts(Boxes(main.RtypeOptionsPanel)))
@@ -123,7 +119,7 @@ Public Class MessageTests
         Run(Sub()
                 Dim main = OpenMain()
                 ShowPage(main, "inputItem", "inputItem##6:6:0#setUp",
-                         "inputItem#" & J(GS, "6", "6", "0", "Item ID: 44", "0", "0", C("A passage."), C("Discuss."), "", J(RSx, C("Model answer."), C("unused")), C("Bg."), C("Fb."), "") & "#0#loadItem")
+                         "inputItem#" & String.Join(GS, "6", "6", "0", "Item ID: 44", "0", "0", C("A passage."), C("Discuss."), "", String.Join(RSx, C("Model answer."), C("unused")), C("Bg."), C("Fb."), "") & "#0#loadItem")
                 Assert.Contains("A passage.", main.EssayScenarioRTF.Text)
                 Assert.Contains("Discuss.", main.EssayQuestionRTF.Text)
                 Assert.Contains("Model answer.", main.EssayAnswerRTF.Text)
@@ -149,7 +145,7 @@ Public Class MessageTests
     Public Sub EssayExamKeepsEachAnswerAndShowsTheNextQuestion()
         Run(Sub()
                 Dim main = OpenMain()
-                Dim q = Function(n As Integer, answer As String) "Exam2Essay#" & J(GS, n.ToString(), C(""), C("Question " & n), C(""), "6", answer) & "#0#displayEssay4"
+                Dim q = Function(n As Integer, answer As String) "Exam2Essay#" & String.Join(GS, n.ToString(), C(""), C("Question " & n), C(""), "6", answer) & "#0#displayEssay4"
                 Dim sent = Scripts(Sub() ShowPage(main, "Exam2Essay", "Exam2Essay#3#0#setUp", q(1, "0")))
                 Assert.Equal({"Question #:1", ""}, {main.itemLabel.Text, main.studAnswerRTF.Text})
                 Assert.Contains("Question 1", main.itemRtf.Text)

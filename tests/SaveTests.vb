@@ -27,7 +27,7 @@ Public Class SaveTests
     Public Sub ScenarioSendsCompressedAndPlainText()
         Run(Sub()
                 Dim main = OpenMain()
-                ShowPage(main, "inputScenario", "inputScenario#" & J(GS, C("x"), C(""), "Scenario ID: 7", "") & "#0#displayScenario")
+                ShowPage(main, "inputScenario", "inputScenario#" & String.Join(GS, C("x"), C(""), "Scenario ID: 7", "") & "#0#displayScenario")
                 main.scenarioRTF.Text = "It's a ""big"" farm"
                 main.scenariobgRTF.Text = "Notes"
                 Dim sent = Save(main)
@@ -78,7 +78,7 @@ Public Class SaveTests
     Public Sub TemplateSendsItsFieldsAndTheAction()
         Run(Sub()
                 Dim main = OpenMain()
-                ShowPage(main, "inputTemplate", "inputTemplate#" & J(GS, "3", C("Old"), C("")) & "#0#displayTemplate_JS")
+                ShowPage(main, "inputTemplate", "inputTemplate#" & String.Join(GS, "3", C("Old"), C("")) & "#0#displayTemplate_JS")
                 main.templateRTF.Text = "Which is ""right""?"
                 main.templateBGRTF.Text = "Lead-in"
                 Dim sent = Save(main)
@@ -204,7 +204,7 @@ Public Class SaveTests
     Public Sub EssayAnswerUploadSendsAllAnswersSoFar()
         Run(Sub()
                 Dim main = OpenMain()
-                ShowPage(main, "Exam2Essay", "Exam2Essay#2#0#setUp", "Exam2Essay#" & J(GS, "2", C(""), C("Q2"), C(""), "6", "0") & "#0#displayEssay4")
+                ShowPage(main, "Exam2Essay", "Exam2Essay#2#0#setUp", "Exam2Essay#" & String.Join(GS, "2", C(""), C("Q2"), C(""), "6", "0") & "#0#displayEssay4")
                 essayAnswers(1) = "A1"
                 essayAnswerLengths(1) = 4
                 main.studAnswerRTF.Text = " Answer two "

@@ -141,9 +141,9 @@ Public Module UI
     ''' <summary>The separators as a page's JSON message carries them: escape text.</summary>
     Public Const GS As String = "\u001d", RSx As String = "\u001e", ESC As String = "\u001b"
 
-    ''' <summary>Fields joined with a separator.</summary>
-    Public Function J(separator As String, ParamArray fields() As String) As String
-        Return String.Join(separator, fields)
+    ''' <summary>The boxes' texts, less the line end that Mono's RichTextBox leaves after RTF.</summary>
+    Public Function Texts(boxes As IEnumerable(Of RichTextBox)) As String()
+        Return boxes.Select(Function(b) b.Text.TrimEnd()).ToArray()
     End Function
 
     ''' <summary>A panel's option boxes, top to bottom.</summary>
