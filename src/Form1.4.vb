@@ -347,9 +347,10 @@ Partial Public Class Form1
                 Me.viewPlusButton.Visible = True
 
                 itemLabel.Text = "Question #:"
-                ' The arrays get params(1)+1 entries and are built only once. "listTest" clears
-                ' essayAnswers so the next essay exam builds them again.
-                If IsNothing(essayAnswers) Then
+                ' The arrays get params(1)+1 entries and are built only once, from the exam's own
+                ' setUp message, not from the previous page's message still in params on
+                ' navigation. "listTest" clears essayAnswers so the next essay exam builds them again.
+                If IsNothing(essayAnswers) AndAlso action = "setUp" AndAlso params(0) = programPage Then
 
                     ReDim essayAnswers(Int(params(1)))
                     ReDim essayAnswerLengths(Int(params(1)))

@@ -293,7 +293,7 @@ Partial Public Class Form1
                     Dim sA As String()
                     ' Entry j is paired with essayAnswers(j + 1): sA(0) with essayAnswers(1),
                     ' sA(1) with essayAnswers(2). essayAnswers must reach index UBound(sA) + 1.
-                    sA = Split(params(1), ChrW(30))
+                    sA = Split(params(1), "\u001e")
                     Dim sReview As String = ""
                     ' With fewer than three essayAnswers entries, only the heading is shown.
                     If UBound(essayAnswers) > 1 Then

@@ -27,7 +27,7 @@ Public Class adminForm
             Exit Sub
         End If
         Dim lines As New List(Of String) From {"Password:" & Trim(adminPasswordText.Text), "LoginPW:" & Trim(loginPWText.Text)}
-        For Each url In Split(urlsText.Text, vbCrLf)
+        For Each url In urlsText.Lines
             If Len(Trim(url)) > 0 Then lines.Add("URLs:" & Trim(url))
         Next
         lines.Add("Fontsizes:" & fontSize)

@@ -24,7 +24,8 @@ Public Class AdminFormTests
                 OnShown("adminForm") = Sub(f)
                                            Dim admin = CType(f, adminForm)
                                            admin.loginPWText.Text = "newpass"
-                                           admin.urlsText.Text &= vbCrLf & "http://127.0.0.1:8765/c.php" & vbCrLf
+                                           ' the box joins typed lines with a bare line feed
+                                           admin.urlsText.Text = "http://127.0.0.1:8765/a.php" & vbLf & "http://127.0.0.1:8765/c.php" & vbLf
                                            admin.saveButton.PerformClick()
                                        End Sub
                 login.adminPasswordText.Text = "boss"

@@ -175,12 +175,14 @@ Public Class MessageTests
                 ShowPage(main, "Exam2Essay", "0#Q1: rivers\r\nQ2: hills\n#0#reviewNTB")
                 Assert.Same(main.TabReview, main.TabControl1.SelectedTab)
                 Assert.Equal("Summary of previous answers for 'No Turning Back' " & vbCrLf & "Q1: rivers" & vbCrLf & "Q2: hills", main.reviewText.Text)
-                ShowPage(main, "Exam2Essay", "Exam2Essay#2#0#setUp")
+                ShowPage(main, "Exam2Essay", "Exam2Essay#3#0#setUp")
                 essayAnswers(1) = RTFCompress("{\rtf1 first\par}")
                 essayAnswers(2) = RTFCompress("{\rtf1 second\par}")
-                ShowPage(main, "Exam2Essay", "1#Q1" & ChrW(30) & "Q2#0#reviewNTB")
+                essayAnswers(3) = RTFCompress("{\rtf1 third\par}")
+                ShowPage(main, "Exam2Essay", "1#Q1" & RSx & "Q2" & RSx & "Q3#0#reviewNTB")
                 Assert.Contains("Q1Your answer: first", main.reviewText.Text.Replace(vbLf, ""))
                 Assert.Contains("Q2" & vbCrLf & "Your answer: second", main.reviewText.Text.Replace(vbLf & vbCrLf, vbCrLf))
+                Assert.Contains("Q3" & vbCrLf & "Your answer: third", main.reviewText.Text.Replace(vbLf & vbCrLf, vbCrLf))
             End Sub)
     End Sub
 

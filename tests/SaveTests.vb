@@ -217,4 +217,17 @@ Public Class SaveTests
                 Assert.Equal("bufferForm.updateB.click();", sent.Last())
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub EssayExamAfterAnotherPageHasASlotForEachQuestion()
+        Run(Sub()
+                Dim main = OpenMain()
+                ShowPage(main, "searchByID", "searchByID#2#0#passToWeb")
+                ShowPage(main, "Exam2Essay", "Exam2Essay#3#0#setUp", "Exam2Essay#" & String.Join(GS, "3", C(""), C("Q3"), C(""), "6", "0") & "#0#displayEssay4")
+                main.studAnswerRTF.Text = "Third"
+                main.TabControl1.SelectedTab = main.TabEssayAnswer
+                Dim f = Fields(Scripts(Sub() main.uploadAnswerButton.PerformClick()))
+                Assert.Equal({"Question #:3", "0,0,0,5"}, {main.itemLabel.Text, f("answerLengthStr")})
+            End Sub)
+    End Sub
 End Class
