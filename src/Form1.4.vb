@@ -302,7 +302,11 @@ Partial Public Class Form1
                 End If
 
                 If typeParameter = UBound(OptionsRTFs) Then
-
+                    ' cleanup hid these, and the lines below that show them again are skipped.
+                    Me.editPanel.Visible = True
+                    Me.saveButton.Visible = True
+                    Me.saveAsButton.Visible = True
+                    Me.saveAsButton.Enabled = False
                     Exit Sub
 
                 End If

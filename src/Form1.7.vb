@@ -463,7 +463,7 @@ Partial Public Class Form1
                 linkedScenarioRTF.Text = ""
                 linkedScenarioLabel.Text = "For Linked Scenario:"
             Case "newItem"
-                itemLabel.Text = "Item ID"
+                itemLabel.Text = "Item ID:"
                 itemRtf.Text = ""
 
                 saveAsButton.Enabled = False

@@ -173,8 +173,10 @@ Partial Public Class Form1
                 typeArray(17) = "postAction2"
                 ' Segments are tested for "Item" first, then "Options", then "Scenario". A segment
                 ' containing more than one keyword is read only by the first match. A non-numeric
-                ' item ID becomes 0, which leads to insert. A non-numeric options or scenario ID
-                ' keeps its earlier value. Int truncates, so "12.7" gives 12.
+                ' item ID becomes 0, which leads to insert. A missing or non-numeric options or
+                ' scenario ID is sent as 0. Int truncates, so "12.7" gives 12.
+                scenarioID = 0
+                optionsID = 0
                 catScript = Split(itemLabel.Text, RS) 'extract itemID to decide save as(insert), save as(save as), or save(update)
                 For _currentIndex2 = 0 To UBound(catScript)
                     If InStr(catScript(_currentIndex2), "Item") > 0 Then
@@ -307,7 +309,7 @@ Partial Public Class Form1
                         scriptStrArray(3) = getTextCRTF(EssayFBRTF)
                         scriptStrArray(4) = getTextCRTF(EssayBGRTF)
                         scriptStrArray(5) = EssayScenarioRTF.Text
-                        scriptStrArray(6) = EssayAnswerRTF.Rtf
+                        scriptStrArray(6) = EssayAnswerRTF.Text
                         scriptStrArray(7) = EssayQuestionRTF.Text
                         scriptStrArray(8) = EssayFBRTF.Text
                         scriptStrArray(9) = EssayBGRTF.Text

@@ -94,7 +94,7 @@ Public Class MessageTests
                 Assert.Equal("C", main.ATypeAnswerList.SelectedItem)
                 Assert.True(main.saveAsButton.Enabled)
                 ShowPage(main, "inputItem", "inputItem###newItem")
-                Assert.Equal({"Item ID", "", ""}, {main.itemLabel.Text, main.ATypeQuestionRTF.Text, main.ATypeOptionsRTF1.Text})
+                Assert.Equal({"Item ID:", "", ""}, {main.itemLabel.Text, main.ATypeQuestionRTF.Text, main.ATypeOptionsRTF1.Text})
                 Assert.False(main.ATypeScenarioRTF.ReadOnly)
                 Assert.Equal(-1, main.ATypeAnswerList.SelectedIndex)
             End Sub)

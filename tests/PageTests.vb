@@ -50,6 +50,16 @@ Public Class PageTests
     End Sub
 
     <Fact>
+    Public Sub OptionsPageOpenedAgainKeepsSaveShown()
+        Run(Sub()
+                Dim main = OpenMain()
+                ShowPage(main, "inputOptions", "inputOptions#6#0#setUp")
+                ShowPage(main, "inputOptions", "inputOptions#6#0#setUp")
+                Assert.Equal({True, True, False, True}, {main.saveButton.Visible, main.saveAsButton.Visible, main.saveAsButton.Enabled, main.editPanel.Visible})
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ListTestDropsTheEssayAnswers()
         Run(Sub()
                 Dim main = OpenMain()
