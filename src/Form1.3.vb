@@ -144,6 +144,8 @@ Partial Public Class Form1
                 ' keeps whatever label it already had.
                 tOptionslabels(j).Text = Chr(64 + j)
                 tOptionsRTFs(j) = New RichTextBox
+                ' Named as the designer's boxes, e.g. ATypeOptionsRTF3, which Clear tests for "Options".
+                tOptionsRTFs(j).Name = tOptionsRTFs(1).Name.TrimEnd("1"c) & j
                 tOptionslabels(j).Font = tOptionslabels(j - 1).Font
                 tOptionslabels(j).Size = tOptionslabels(j - 1).Size
                 tOptionsRTFs(j).Font = tOptionsRTFs(j - 1).Font

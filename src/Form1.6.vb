@@ -44,7 +44,7 @@ Partial Public Class Form1
         Dim fontToUse = New Font("Times New Roman", Int(defaultFontSize), FontStyle.Regular)
         Dim rchTexts() As RichTextBox = {scenarioRTF, scenariobgRTF, scenarioRTF, ATypeScenarioRTF, ATypeQuestionRTF, ATypeFBRTF, ATypeBGRTF, RTypeScenarioRTF, RTypeQuestionRTF, RTypeFBRTF, RTypeBGRTF,
             EssayScenarioRTF, EssayQuestionRTF, EssayAnswerRTF, EssayBGRTF, EssayFBRTF, optionsQuestionrtf, optionsBgrtf, optionsIntroRTF, optionsRTF1, optionsRTF2, optionsRTF3,
-            optionsRTF4, optionsRTF5, ATypeOptionsIntroRTF, ATypeOptionsRTF1, ATypeOptionsRTF2, RTypeOptionsIntroRTF, RTypeOptionsRTF1, RTypeOptionsRTF2, RTypeOptionsRTF3, RTypeOptionsRTF4, RTypeOptionsRTF5, studAnswerRTF}
+            optionsRTF4, optionsRTF5, ATypeOptionsIntroRTF, ATypeOptionsRTF1, ATypeOptionsRTF2, RTypeOptionsIntroRTF, RTypeOptionsRTF1, RTypeOptionsRTF2, RTypeOptionsRTF3, RTypeOptionsRTF4, RTypeOptionsRTF5, studAnswerRTF, templateRTF, templateBGRTF}
 
         fontToUse = New Font(defaultFontName, Int(defaultFontSize))
         ' Every box listed above gets the same font and the Click handler that tracks the last

@@ -185,6 +185,8 @@ Partial Public Class Form1
                 typeParameter = CShort(multiParam(4))
                 ' Type parameters start at 6, so 6 selects index 0 and 8 selects index 2.
                 OptionsTypeParamCombo.SelectedIndex = typeParameter - 6
+                ' An unchanged index runs no SelectedIndexChanged, so the boxes are fitted here.
+                doOptions(OptionsRTFs, OptionsLabels, optionsPanel)
                 Dim sOptionsArray As String()
                 sOptionsArray = Split(multiParam(1), "\u001e")
 

@@ -368,7 +368,7 @@ T2:
         rtf = onfocusRTF
         e_name = rtf.Name
 
-        If InStr(e_name, "Scenario") > 0 Then
+        If InStr(e_name, "Scenario", CompareMethod.Text) > 0 Then
 
             'parse item label
             a = Split(itemLabel.Text, Chr(&H1E))

@@ -3,18 +3,17 @@ Public Class enlargeForm
     Dim callRTF As RichTextBox
 
     ''' <summary>
-    ''' Must be called before the form loads, because Load reads callRTF.ReadOnly and fails while it
-    ''' is Nothing.
+    ''' Must be called before the form loads, because Load fills the view from callRTF and reads
+    ''' its ReadOnly, and fails while it is Nothing.
     ''' </summary>
     Sub setRTF(ByRef _rtf As RichTextBox)
         callRTF = _rtf
-
-        Me.RichTextBox1.Rtf = _rtf.Rtf
 
 
     End Sub
 
     Private Sub enlargeForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Me.RichTextBox1.Rtf = callRTF.Rtf
         If callRTF.ReadOnly Then
             RichTextBox1.ReadOnly = True
             toolStrip1.Visible = False

@@ -26,6 +26,21 @@ Public Class EditTests
     End Sub
 
     <Fact>
+    Public Sub ToolbarReachesTheTemplateBoxes()
+        Run(Sub()
+                Dim main = OpenMain()
+                ShowPage(main, "inputTemplate", "inputTemplate#" & String.Join(GS, "3", C("Old"), C("")) & "#0#displayTemplate_JS")
+                For Each box In {main.templateRTF, main.templateBGRTF}
+                    box.Text = "Hello world"
+                    ClickBox(box)
+                    box.Select(0, 6)
+                    main.CutButton.PerformClick()
+                    Assert.Equal("world", box.Text)
+                Next
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub FontColourOffsetsAndResetActOnTheClickedBox()
         Run(Sub()
                 Dim main = OpenScenario()
@@ -77,11 +92,18 @@ Public Class EditTests
                 ClickBox(main.scenarioRTF)
                 main.clearButton.PerformClick()
                 Assert.Equal("", main.scenarioRTF.Text)
-                ShowPage(main, "inputItem", "inputItem##1:1:3#setUp", "inputItem#" & String.Join(GS, "1", "1", "3", "Item ID: 42", "7", "5", C("A farm."), C("Q"), "0", String.Join(RSx, C(""), C("a"), C("b"), C("c")), C(""), C(""), "1") & "#0#loadItem")
-                ClickBox(main.ATypeOptionsRTF1)
+                ShowPage(main, "inputItem", "inputItem##1:1:3#setUp", "inputItem#" & String.Join(GS, "1", "1", "3", "Item ID: 42", "7", "5", C("A farm."), C("Q"), "0", String.Join(RSx, C(""), C("a"), C("b"), C("c")), C(""), C(""), "1") & "#0#loadItem",
+                         "inputItem#" & String.Join(ESC, "Scenario ID: 58", C("A hill."), C("")) & "#0#displayScenario_JS")
+                ClickBox(main.scenarioRTF)
                 main.clearButton.PerformClick()
-                Assert.Equal("To clear imported option set, you need to use clear button on Options Panel", Messages.Last())
-                Assert.Equal("a", main.ATypeOptionsRTF1.Text.Trim())
+                Assert.Equal({"", "Scenario"}, {main.scenarioRTF.Text, main.scenarioLabel.Text})
+                For Each box In {main.ATypeOptionsRTF1, Boxes(main.ATypeOptionsPanel)(3)}
+                    ClickBox(box)
+                    main.clearButton.PerformClick()
+                    Assert.Equal("To clear imported option set, you need to use clear button on Options Panel", Messages.Last())
+                    Messages.Clear()
+                Next
+                Assert.Equal({"a", "c"}, {main.ATypeOptionsRTF1.Text.Trim(), Boxes(main.ATypeOptionsPanel)(3).Text.Trim()})
                 ClickBox(main.ATypeScenarioRTF)
                 main.clearButton.PerformClick()
                 Assert.Equal("", main.ATypeScenarioRTF.Text)
@@ -111,6 +133,27 @@ Public Class EditTests
                 Assert.True(toolbar)
                 Assert.Equal({"Hello", ""}, {copied, cleared})
                 Assert.Equal("Bigger text", main.scenarioRTF.Text.TrimEnd())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EnlargeQuitWithNoEditsKeepsTheFormat()
+        Run(Sub()
+                Dim main = OpenScenario()
+                ClickBox(main.scenarioRTF)
+                For Each line In {"First", "Second"}
+                    main.scenarioRTF.Rtf = RTFDecompress(C(line))
+                    main.scenarioRTF.Select(0, 1)
+                    Dim font = main.scenarioRTF.SelectionFont
+                    Dim shown As String = Nothing
+                    OnShown("enlargeForm") = Sub(f)
+                                                 shown = CType(f, enlargeForm).RichTextBox1.Text
+                                                 CType(f, enlargeForm).quitCmd.PerformClick()
+                                             End Sub
+                    main.enlargeButton.PerformClick()
+                    main.scenarioRTF.Select(0, 1)
+                    Assert.Equal({line, font.Name, "10"}, {shown.TrimEnd(), main.scenarioRTF.SelectionFont.Name, main.scenarioRTF.SelectionFont.Size.ToString()})
+                Next
             End Sub)
     End Sub
 

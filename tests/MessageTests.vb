@@ -27,12 +27,17 @@ Public Class MessageTests
     Public Sub SetOptionsOnInputItemAndSearchOptionsAreReadOnly()
         Run(Sub()
                 Dim main = OpenMain()
-                ShowPage(main, "inputItem", "inputItem##1:1:3#setUp",
-                         "inputItem#" & String.Join(GS, "Options ID: 5", Options(6), C("Lead-in."), C(""), "6", "0") & "#0#setOptions")
+                Dim item = {"inputItem##1:1:3#setUp", "inputItem#" & String.Join(GS, "Options ID: 5", Options(6), C("Lead-in."), C(""), "6", "0") & "#0#setOptions"}
+                ShowPage(main, "inputItem", item)
                 Assert.Same(main.TabOptions, main.TabControl1.SelectedTab)
                 Assert.True(main.importOptions.Visible)
                 Assert.Equal("Options ID: 5", main.optionsLabel.Text)
                 Assert.True(main.optionsRTF1.ReadOnly And main.optionsQuestionrtf.ReadOnly)
+                ' five options for the item: the next page's cleanup fits the set's boxes to five
+                main.ATypeParamCombo.SelectedIndex = 2
+                ShowPage(main, "inputItem", item)
+                Assert.DoesNotContain(Messages, Function(m) m.StartsWith("onwebmessage"))
+                Assert.Equal("Option 6", Texts(Boxes(main.optionsPanel)).Last())
                 ShowPage(main, "searchOptions", "searchOptions#" & String.Join(GS, "Options ID: 6", Options(6), C("Lead-in."), C(""), "6", "1") & "#0#displayOptions_JS")
                 Assert.Equal("Options ID: 6", main.itemLabel.Text)
                 Assert.True(main.optionsRTF1.ReadOnly And main.optionsQuestionrtf.ReadOnly)
