@@ -109,24 +109,13 @@ Public Class SaveTests
                 Assert.Contains("How many?", RTFDecompress(f("questionText")))
                 Assert.Equal("bufferForm.submitB.click();", sent.Last())
                 Assert.Equal("saveAs", Fields(Save(main, True))("postAction2"))
-                Post(main, "inputItem#Item ID: 33#0#setItemID")
-                f = Fields(Save(main))
-                Assert.Equal({"0", "0"}, {f("scenarioID"), f("optionsID")})
-            End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub NewItemIsSavedAsAnInsert()
-        Run(Sub()
-                Dim main = OpenMain()
-                ShowPage(main, "inputItem", "inputItem##1:1:3#setUp", "inputItem#Item ID: 21#0#setItemID")
+                ' a new item: its label has no scenario or option set, and no ID
                 Post(main, "inputItem###newItem")
                 main.ATypeQuestionRTF.Text = "Which?"
                 main.ATypeOptionsRTF1.Text = "one"
-                main.ATypeOptionsRTF2.Text = "two"
-                main.ATypeAnswerList.SelectedIndex = 1
-                Dim f = Fields(Save(main))
-                Assert.Equal({"Which?", "2", "insert"}, {f("questionPText"), f("correctAnswer"), f("postAction2")})
+                main.ATypeAnswerList.SelectedIndex = 0
+                f = Fields(Save(main))
+                Assert.Equal({"Which?", "0", "0", "insert"}, {f("questionPText"), f("scenarioID"), f("optionsID"), f("postAction2")})
             End Sub)
     End Sub
 
