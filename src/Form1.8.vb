@@ -398,7 +398,7 @@ T2:
 
             ElseIf e_name = scenarioRTF.Name Then
 
-                scenarioLabel.Text = "Scenario"
+                scenarioLabel.Text = "Scenario:"
 
             End If
 

@@ -96,7 +96,9 @@ Public Class EditTests
                          "inputItem#" & String.Join(ESC, "Scenario ID: 58", C("A hill."), C("")) & "#0#displayScenario_JS")
                 ClickBox(main.scenarioRTF)
                 main.clearButton.PerformClick()
-                Assert.Equal({"", "Scenario"}, {main.scenarioRTF.Text, main.scenarioLabel.Text})
+                Assert.Equal({"", "Scenario:"}, {main.scenarioRTF.Text, main.scenarioLabel.Text})
+                main.importScenario.PerformClick()
+                Assert.Equal("No Scenario selected for import", Messages.Last())
                 For Each box In {main.ATypeOptionsRTF1, Boxes(main.ATypeOptionsPanel)(3)}
                     ClickBox(box)
                     main.clearButton.PerformClick()
