@@ -167,6 +167,7 @@ doNothing:
                 Dim tFontStyle As FontStyle
                 If rtf.SelectionFont.Bold = True Then tFontStyle = FontStyle.Regular Else tFontStyle = FontStyle.Bold
                 If rtf.SelectionFont.Italic = True Then tFontStyle = tFontStyle Or FontStyle.Italic
+                If rtf.SelectionFont.Underline = True Then tFontStyle = tFontStyle Or FontStyle.Underline
                 rtf.SelectionFont = New Font(.FontFamily, .Size, tFontStyle)
             End With
         End If
@@ -238,6 +239,7 @@ doNothing:
 skip:
         Next
 
+        rtfTemp.Dispose()
         rtfTemp = Nothing
     End Sub
     Sub subScript(ByVal rtf As RichTextBox)

@@ -175,6 +175,8 @@ Err_Hand:
         nextIndex = 0
         ' The bitmap is sized to the graph box as it is now, and later redraws reuse it, so
         ' resizing after this does not rescale the plot.
+        ' The previous plot's bitmap is released once the graph box no longer shows it.
+        If Not IsNothing(bit) Then irtGraph.Image = Nothing : g.Dispose() : bit.Dispose()
         bit = New Bitmap(irtGraph.Width, irtGraph.Height)
         g = Graphics.FromImage(bit)
         plotGraph2()
@@ -322,9 +324,9 @@ Err_Hand:
                     z = eBase ^ (b * x - a)
                     theta = z / (1 + z)
                 ElseIf graphType = 3 Then
-                    ' 3PL curve: theta = c + (1 - c) / (1 + e^(-a(x - b))), so c is the lower
-                    ' asymptote.
-                    z = (1 + eBase ^ (-1 * a * (x - b)))
+                    ' 3PL curve: theta = c + (1 - c) / (1 + e^(-b(x - a))), so c is the lower
+                    ' asymptote and, as in the label, a is the difficulty and b the discrimination.
+                    z = (1 + eBase ^ (-1 * b * (x - a)))
                     theta = c + (1 - c) / z
                 End If
                 ' Map x in [-5, 5] onto the plot area. For example, with a width of 530, unitx =
@@ -366,6 +368,7 @@ Err_Hand:
         ' 9.
         nextIndex += (numConcurrent - index)
         irtGraph.Image = bit
+        myPen1.Dispose() : myPen2.Dispose() : myPen3.Dispose() : Font1.Dispose() : Font2.Dispose() : aString.Dispose()
         checkChangeButtons()
         Exit Sub
 Err_Hand:

@@ -213,6 +213,7 @@ Partial Public Class Form1
         ' This allows shrinking while the height is at least the original minus 3 steps, so the
         ' smallest height is the original minus 4 steps. For example, 600 and 20 stops at 520.
         If Me.Height >= _originalHeight - (3 * heightChange) Then
+            UpperPanel.Height -= heightChange
             WebView21.Height -= heightChange
             lowerPanel.Top -= heightChange
             Me.Height -= heightChange
@@ -314,7 +315,7 @@ Partial Public Class Form1
             If j > i Then
                 mark = True
                 s1 = Mid(photoStr, 1, i - 1)
-                s2 = Mid(photoStr, j + 2)
+                s2 = Mid(photoStr, j + 1)
                 photoStr = s1 & "\objw4799\obj6399{\" & s2
                 photoStr = s1 & "\pict\wmetafile8\picw4799\pich6399\picwgoal4799\pichgoal6399 " & s2
             End If

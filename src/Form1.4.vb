@@ -76,7 +76,7 @@ Partial Public Class Form1
         s = Split(options, "\u001e", , CompareMethod.Binary)
         optionRTFone = decodeString(Trim(s(0)), 1, 1, 0)
 
-        HeaderRtf.Rtf = "{\rtf1\" & decodeString(Trim(s(0)), 1, 1, 0) & " }"
+        HeaderRtf.Rtf = "{\rtf1 " & decodeString(Trim(s(0)), 1, 1, 0) & " }"
 
         ' The stem text is kept only when it renders something visible after trimming.
         If Len(Trim(HeaderRtf.Text)) > 0 Then
@@ -467,9 +467,9 @@ Partial Public Class Form1
                     ' params(2) holds colon-separated fields: typeID, genericTypeID, then
                     ' typeParameter.
                     tParams = Split(params(2), ":")
-                    If tParams.Count > 0 Then genericTypeID = Int(tParams(1))
+                    If tParams.Count > 0 Then typeID = Int(tParams(0))
 
-                    If tParams.Count > 1 Then typeID = Int(tParams(0))
+                    If tParams.Count > 1 Then genericTypeID = Int(tParams(1))
 
                     If tParams.Count > 2 Then typeParameter = Int(tParams(2))
 

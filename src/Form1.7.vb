@@ -140,7 +140,7 @@ Partial Public Class Form1
                 ' without changing the selected tab.
                 If Not TabControl1.TabPages.Contains(TabScenario) Then
                     TabControl1.TabPages.Add(TabScenario)
-                    TabTemplate.BackColor = Color.LightBlue
+                    TabScenario.BackColor = Color.LightBlue
                     TabControl1.SelectedTab = TabScenario
                 End If
                 importScenario.Visible = True
@@ -198,7 +198,7 @@ Partial Public Class Form1
                 If programLabel.Text = "inputItem" Or programLabel.Text = "delete" Then
                     If Not TabControl1.TabPages.Contains(TabOptions) Then
                         TabControl1.TabPages.Add(TabOptions)
-                        TabTemplate.BackColor = Color.LightGreen
+                        TabOptions.BackColor = Color.LightGreen
                     End If
                     TabControl1.SelectedTab = TabOptions
                     importOptions.Visible = True

@@ -29,7 +29,7 @@ Partial Public Class Form1
         End If
 
         Select Case programLabel.Text
-            Case "Exam2Eassy"
+            Case "Exam2Essay"
                 uploadAnswer()
                 javaScript = "saveAnswerForm.submitB.click();"
             Case "inputScenario"
@@ -327,7 +327,7 @@ Partial Public Class Form1
         ' Only programs outside this list need an answer. Slots 15 and 16 follow the 18-slot
         ' inputItem layout.
         Select Case programLabel.Text
-            Case "inputOptions", "inputScenario", "inputTemplate", "localSetOptions", "markAssignments2", "register"
+            Case "inputOptions", "inputScenario", "inputTemplate", "localSetOptions", "markAssignments2", "register", "Exam2Essay"
                 'setting is fixed, there is no optionsAnswerPText
             Case Else
                 'setting is flexible, you need to know the answer
@@ -335,8 +335,8 @@ Partial Public Class Form1
                     MsgBox("No answer selected")
                     Exit Sub
                 Else
-                    scriptStrArray(15) = correctAnswer
-                    scriptStrArray(16) = optionsAnswerPText
+                    scriptStrArray(15) = Replace(Replace(Replace(correctAnswer, RS, " "), DQ, ""), SQ, " ")
+                    scriptStrArray(16) = Replace(Replace(Replace(optionsAnswerPText, RS, " "), DQ, ""), SQ, " ")
                 End If
         End Select
         ' A numeric answer is either one number or "lower to upper". The split on " to " ignores
@@ -359,9 +359,10 @@ Partial Public Class Form1
             End If
         End If
 
-        ' Each field gets one assignment built from its ID and value at the same index.
+        ' Each field gets one assignment built from its ID and value at the same index. A quoted
+        ' script value cannot hold a raw line break, so line breaks go as \r and \n escapes.
         For _currentIndex2 = 0 To typeArray.Count - 1
-            assignScriptArray(_currentIndex2) = String.Format("document.getElementById('{0}').value = '{1}';", typeArray(_currentIndex2), scriptStrArray(_currentIndex2))
+            assignScriptArray(_currentIndex2) = String.Format("document.getElementById('{0}').value = '{1}';", typeArray(_currentIndex2), Replace(Replace(scriptStrArray(_currentIndex2), vbCr, "\r"), vbLf, "\n"))
         Next
         'post CRTF and question strings and their parameters
         'although the following code block can be accommodated under above code block, however,

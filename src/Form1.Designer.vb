@@ -1104,6 +1104,7 @@ Partial Class Form1
         Me.TabATypeB.Controls.Add(Me.ATypeBGLabel)
         Me.TabATypeB.Controls.Add(Me.ATypeBGRTF)
         Me.TabATypeB.Controls.Add(Me.ATypeFBRTF)
+        Me.TabATypeB.AutoScroll = True
         Me.TabATypeB.Location = New System.Drawing.Point(4, 26)
         Me.TabATypeB.Name = "TabATypeB"
         Me.TabATypeB.Size = New System.Drawing.Size(1006, 372)

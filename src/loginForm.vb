@@ -22,8 +22,8 @@ Public Class loginForm
         CheckInternetConnection()
         textReader = New IO.StreamReader(Application.StartupPath & "\talmerenProfile.txt")
         decryptedText = textReader.ReadToEnd
-        decryptedText = decrypt(decryptedText)
         textReader.Close()
+        decryptedText = decrypt(decryptedText)
         strings = Split(decryptedText, vbCrLf)
 
         ReDim urls(0)

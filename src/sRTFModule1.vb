@@ -229,14 +229,13 @@ Module sRTFModule1
                             End If
                             m += 1
                         Loop
-                        If Not match Then
+                        If Not match And Not trueFound Then
                             ' fonts and fontNames grow together so their indexes stay aligned.
                             ReDim Preserve printObject.fonts(UBound(printObject.fonts) + 1)
                             ReDim Preserve printObject.fontNames(UBound(printObject.fontNames) + 1)
                             fontXtra = UBound(printObject.fonts)
-                            ' The entry is renumbered by its position n in the table, not by
-                            ' fontKey.
-                            fonts(n) = Replace(fonts(n), "\f" & n & "\", "\f" & fontXtra & "\")
+                            ' The entry is renumbered from its own number, fontKey.
+                            fonts(n) = Replace(fonts(n), "\f" & fontKey & "\", "\f" & fontXtra & "\")
                             fields = Split(fonts(n), "\")
                             printObject.fontNames(UBound(printObject.fontNames)) = fields(UBound(fields))
                             ' fontMissing is the count of "{" minus one. The entry is padded until
@@ -334,19 +333,22 @@ Module sRTFModule1
                 Loop
                 If trueColorFound Then
                 Else
+                    ' Renamed references are marked as \cf' so that a later colour renamed from
+                    ' the same number does not sweep them up. The marks go after the loop.
                     If match Then
-                        decodeString = Replace(decodeString, "\cf" & trueColor & " ", "\cf" & colorKey & " ")
-                        decodeString = Replace(decodeString, "\cf" & trueColor & "\", "\cf" & colorKey & "\")
+                        decodeString = Replace(decodeString, "\cf" & trueColor & " ", "\cf'" & colorKey & " ")
+                        decodeString = Replace(decodeString, "\cf" & trueColor & "\", "\cf'" & colorKey & "\")
                     Else
                         ReDim Preserve printObject.colors(UBound(printObject.colors) + 1)
                         printObject.colors(UBound(printObject.colors)) = fields2(n)
-                        decodeString = Replace(decodeString, "\cf" & trueColor & " ", "\cf" & (UBound(printObject.colors) + 1) & " ")
-                        decodeString = Replace(decodeString, "\cf" & trueColor & "\", "\cf" & (UBound(printObject.colors) + 1) & "\")
+                        decodeString = Replace(decodeString, "\cf" & trueColor & " ", "\cf'" & (UBound(printObject.colors) + 1) & " ")
+                        decodeString = Replace(decodeString, "\cf" & trueColor & "\", "\cf'" & (UBound(printObject.colors) + 1) & "\")
                     End If
 
                 End If
             End If
         Next
+        decodeString = Replace(decodeString, "\cf'", "\cf")
 
         colorStart = decodeString.IndexOf("\viewkind")
         If colorStart < 0 Then

@@ -68,6 +68,7 @@ Public Class MessageTests
     <InlineData("4:4:6", "TabRTypeA,TabRTypeB", 6, "A,B,C,D,E,F", "One")>
     <InlineData("6:6:0", "TabEssayA,TabEssayB", 0, "", "")>
     <InlineData("9:9:0", "TabEssayA,TabEssayB", 0, "", "")>
+    <InlineData("0", "TabATypeA,TabATypeB", 2, "A,B", "One")>
     Public Sub SetUpOnInputItemLaysOutEachItemType(setUp As String, tabNames As String, options As Integer, letters As String, selection As String)
         Run(Sub()
                 Dim main = OpenMain()

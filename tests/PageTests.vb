@@ -81,6 +81,14 @@ Public Class PageTests
                     Assert.Contains(part, text)
                 Next
                 Assert.True(text.IndexOf("Tom has") < text.IndexOf("How many") And text.IndexOf("How many") < text.IndexOf("A. three"))
+                ' a part's own fonts and colours: Times already stands at 3, red at 2, and orange is new
+                Dim own = "{\rtf1\ansi\deff0{\fonttbl{\f0\fnil Arial;}{\f1\fnil Georgia;}{\f2\fnil Verdana;}{\f3\fnil Times New Roman;}}{\colortbl ;\red255\green0\blue0;\red255\green165\blue0;}\viewkind4\uc1\pard\f3\fs20\cf1 Red\cf2 Orange\par}"
+                ShowPage(main, "searchByID", "searchByID#" & String.Join(GS, "43", C("Tom."), RTFCompress(own), C(""), "1", "", "ItemID: 43", "") & "#0#displayItem8")
+                Assert.Single(printObject.fontNames, "fnil Times New Roman")
+                For Each part In {"Red", "Orange"}
+                    main.itemRtf.Select(main.itemRtf.Text.IndexOf(part), part.Length)
+                    Assert.Equal(Color.FromName(part).ToArgb(), main.itemRtf.SelectionColor.ToArgb())
+                Next
             End Sub)
     End Sub
 
@@ -129,6 +137,10 @@ Public Class PageTests
                 main.nextButton.PerformClick()
                 Assert.Equal("ItemID:13 (40) Difficulty=1.5; Discrimination=0.3; Guess=0.2", main.itemLabel1.Text)
                 Assert.Equal("3PLM", main.graphTypeLabel1.Text)
+                ' the 3PL curve is halfway between the guess and 1 at x = Difficulty
+                bmp = CType(main.irtGraph.Image, Bitmap)
+                Dim u = CInt(30 + (5 + 1.5) * (bmp.Width - 60) / 10), v = CInt(bmp.Height - 30 - 0.6 * (bmp.Height - 60))
+                Assert.Contains(Enumerable.Range(v - 3, 7), Function(y) bmp.GetPixel(u, y).ToArgb() = Color.Red.ToArgb())
                 Assert.False(main.itemLabel2.Visible)
                 main.previousButton.PerformClick()
                 Assert.Equal("ItemID:11 (30) Difficulty=0.5", main.itemLabel1.Text)

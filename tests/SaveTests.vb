@@ -152,6 +152,7 @@ Public Class SaveTests
 
     <Theory>
     <InlineData("6:6:0", "Rivers shape valleys.", "")>
+    <InlineData("6:6:0", "It's wet.", "")>
     <InlineData("9:9:0", "3.5 to 4", "")>
     <InlineData("9:9:0", "7", "")>
     <InlineData("9:9:0", "abc", "Not numeric input detected.")>
@@ -168,7 +169,8 @@ Public Class SaveTests
                     Assert.Equal(refusal, Messages.Last())
                 Else
                     Dim f = Fields(sent)
-                    Assert.Equal({answer, answer, answer, "Explain."}, {f("correctAnswer"), f("optionsAnswerPText"), f("optionsPText"), f("questionPText")})
+                    Dim plain = answer.Replace("'", " ") ' an apostrophe would end the script's quoted value
+                    Assert.Equal({plain, plain, plain, "Explain."}, {f("correctAnswer"), f("optionsAnswerPText"), f("optionsPText"), f("questionPText")})
                 End If
             End Sub)
     End Sub
