@@ -173,10 +173,10 @@ Err_Hand:
         irtGraph.BackColor = Color.WhiteSmoke
         ' Restart paging at the first item on every new plot.
         nextIndex = 0
-        ' The bitmap is sized to the graph box as it is now, and later redraws reuse it, so
-        ' resizing after this does not rescale the plot.
         ' The previous plot's bitmap is released once the graph box no longer shows it.
         If Not IsNothing(bit) Then irtGraph.Image = Nothing : g.Dispose() : bit.Dispose()
+        ' The bitmap is sized to the graph box as it is now, and later redraws reuse it, so
+        ' resizing after this does not rescale the plot.
         bit = New Bitmap(irtGraph.Width, irtGraph.Height)
         g = Graphics.FromImage(bit)
         plotGraph2()
