@@ -77,7 +77,7 @@ Partial Public Class Form1
 888:    MsgBox("CheckRTF " & Err.Description)
 
     End Sub
-    Private Sub programLabel_Click(sender As Object, e As EventArgs) Handles programLabel.TextChanged
+    Private Sub programLabel_TextChanged(sender As Object, e As EventArgs) Handles programLabel.TextChanged
 
         ' This runs on TextChanged. The zoom buttons are shown only in searchByID mode.
         If programLabel.Text = "searchByID" Then

@@ -97,11 +97,11 @@ Err_Hand:
         generalSortOptions(RtfBoxes)
     End Sub
 
-    Private Sub viewCmd_Click(sender As Object, e As EventArgs) Handles viewPlusButton.Click
+    Private Sub viewPlusButton_Click(sender As Object, e As EventArgs) Handles viewPlusButton.Click
         viewPlus(itemRtf)
     End Sub
 
-    Private Sub ViewMinus_Click(sender As Object, e As EventArgs) Handles ViewMinusButton.Click
+    Private Sub ViewMinusButton_Click(sender As Object, e As EventArgs) Handles ViewMinusButton.Click
         ViewMinus(itemRtf)
     End Sub
 
@@ -375,7 +375,7 @@ Err_Hand:
 888:    MsgBox("IRTGraphModule:" + System.Reflection.MethodBase.GetCurrentMethod().Name + "::" + Err.Description)
     End Sub
 
-    Private Sub topButton_Click_1(sender As Object, e As EventArgs) Handles topButton.Click
+    Private Sub topButton_Click(sender As Object, e As EventArgs) Handles topButton.Click
         Dim i As Integer
         nextIndex = 0
         ' Clear the shared bitmap first, because plotGraph2 redraws the axes and curves on top of

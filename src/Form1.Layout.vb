@@ -346,7 +346,7 @@ Partial Public Class Form1
         Return photoStr
 
     End Function
-    Private Sub uploadButton1_Click(sender As Object, e As EventArgs) Handles uploadButton.Click
+    Private Sub uploadButton_Click(sender As Object, e As EventArgs) Handles uploadButton.Click
 
         Call getDataToWeb()
 

@@ -68,7 +68,7 @@ Partial Public Class Form1
     ''' ".php", so ".../items/scenario.php" gives "scenario". A URL ending in "/" gives an empty
     ''' name.
     ''' </summary>
-    Private Sub WebView21_Click(sender As Object, e As EventArgs) Handles WebView21.SourceChanged
+    Private Sub WebView21_SourceChanged(sender As Object, e As EventArgs) Handles WebView21.SourceChanged
         Dim b() As String = Split(WebView21.Source.ToString, "/")
         Dim c As String = Replace(b(UBound(b, 1)), ".php", "")
         ' Runs before the labels change and before selectTabs switches to the new page's tabs.

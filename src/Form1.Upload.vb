@@ -28,7 +28,7 @@ Partial Public Class Form1
     End Sub
     Private Async Sub uploadAnswer()
         Dim ansString As String = ""
-        Dim lenthString As String = "0"
+        Dim lengthString As String = "0"
         Dim NamePart(), valuePart(), elementId() As String
         ReDim NamePart(2), valuePart(2), elementId(2)
         Dim tasks(3) As Task
@@ -46,13 +46,13 @@ Partial Public Class Form1
         ' a,b give ",a,b" and lengths 5,7 give "0,5,7".
         For _currentIndex2 = 1 To UBound(essayAnswers)
             ansString &= "," & essayAnswers(_currentIndex2)
-            lenthString &= "," & essayAnswerLengths(_currentIndex2)
+            lengthString &= "," & essayAnswerLengths(_currentIndex2)
         Next
         valuePart(0) = ansString
         elementId(0) = "answerStr"
         NamePart(0) = String.Format("document.getElementById('{0}').value = '{1}';", elementId(0), valuePart(0))
 
-        valuePart(1) = lenthString
+        valuePart(1) = lengthString
         elementId(1) = "answerLengthStr"
         NamePart(1) = String.Format("document.getElementById('{0}').value = '{1}';", elementId(1), valuePart(1))
         ' Clears the flag that setNewData sets to 1.

@@ -33,11 +33,11 @@ Public Class enlargeForm
         MsgBox(Me.Name & ":" & MethodBase.GetCurrentMethod.Name & "::" & Err.Description)
     End Sub
 
-    Private Sub viewCmd_Click(sender As Object, e As EventArgs) Handles viewPlusButton.Click
+    Private Sub viewPlusButton_Click(sender As Object, e As EventArgs) Handles viewPlusButton.Click
         viewPlus(RichTextBox1)
     End Sub
 
-    Private Sub ViewMinus_Click(sender As Object, e As EventArgs) Handles ViewMinusButton.Click
+    Private Sub ViewMinusButton_Click(sender As Object, e As EventArgs) Handles ViewMinusButton.Click
         ViewMinus(RichTextBox1)
     End Sub
 

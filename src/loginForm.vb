@@ -18,7 +18,7 @@ Public Class loginForm
     Dim textReader As StreamReader
     Dim textWriter As StreamWriter
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub loginForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         CheckInternetConnection()
         textReader = New IO.StreamReader(Application.StartupPath & "\talmerenProfile.txt")
         decryptedText = textReader.ReadToEnd
@@ -116,7 +116,7 @@ Public Class loginForm
     End Sub
 
 
-    Private Sub loginPWText_TextChanged(sender As Object, e As KeyEventArgs) Handles loginPWText.KeyDown
+    Private Sub loginPWText_KeyDown(sender As Object, e As KeyEventArgs) Handles loginPWText.KeyDown
         If e.KeyCode = Keys.Enter Then
             loginButton.PerformClick()
         End If
