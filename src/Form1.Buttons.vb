@@ -130,9 +130,9 @@ Partial Public Class Form1
 
     Private Sub exitButton_Click(sender As Object, e As EventArgs) Handles exitButton.Click
         _currentIndex2 = MsgBox("Are you sure ?", MsgBoxStyle.YesNo)
-        ' MsgBox returns 7 (MsgBoxResult.No) only for No, so any other result goes ahead. End then
+        ' MsgBox returns MsgBoxResult.No only for No, so any other result goes ahead. End then
         ' stops the process at once, and no further form events run.
-        If _currentIndex2 <> 7 Then
+        If _currentIndex2 <> MsgBoxResult.No Then
             loginForm.Close()
             End
         End If
@@ -147,22 +147,22 @@ Partial Public Class Form1
         'label separator is character \u001E
 
         _currentIndex2 = MsgBox("Are you sure ?", MsgBoxStyle.YesNo)
-        If _currentIndex2 <> 7 Then
+        If _currentIndex2 <> MsgBoxResult.No Then
 
             Dim a() As String
 
             Dim s1 As String
-            ' itemLabel holds segments split by Chr(&H1E). a(0) is always kept, and any later
+            ' itemLabel holds segments split by RS. a(0) is always kept, and any later
             ' segment containing "Options" is dropped. For example, "Item␞Scenario: 4␞Options: 7"
             ' becomes "Item␞Scenario: 4".
-            a = Split(itemLabel.Text, Chr(&H1E))
+            a = Split(itemLabel.Text, RS)
 
             s1 = a(0)
             ' The field _currentIndex2 is reused as the loop counter and overwrites the MsgBox
             ' result, which is no longer needed.
             For _currentIndex2 = 1 To UBound(a)
 
-                If InStr(a(_currentIndex2), "Options") < 1 Then s1 = s1 & Chr(&H1E) & a(_currentIndex2)
+                If InStr(a(_currentIndex2), "Options") < 1 Then s1 = s1 & RS & a(_currentIndex2)
 
             Next _currentIndex2
 
@@ -183,16 +183,16 @@ Partial Public Class Form1
         'label separator is character \u001E
 
         _currentIndex2 = MsgBox("Are you sure ?", MsgBoxStyle.YesNo)
-        If _currentIndex2 <> 7 Then
+        If _currentIndex2 <> MsgBoxResult.No Then
 
             Dim a() As String
             Dim s1 As String
-            a = Split(itemLabel.Text, Chr(&H1E))
+            a = Split(itemLabel.Text, RS)
 
             s1 = a(0)
             For _currentIndex2 = 1 To UBound(a)
 
-                If InStr(a(_currentIndex2), "Options") < 1 Then s1 = s1 & Chr(&H1E) & a(_currentIndex2)
+                If InStr(a(_currentIndex2), "Options") < 1 Then s1 = s1 & RS & a(_currentIndex2)
 
             Next _currentIndex2
 
@@ -260,7 +260,7 @@ Partial Public Class Form1
 
         End If
 
-        a = Split(itemLabel.Text, Chr(&H1E))
+        a = Split(itemLabel.Text, RS)
 
 
         ' Every segment after the first that contains "Options" is replaced. If none is found, the
@@ -276,10 +276,10 @@ Partial Public Class Form1
 
 
         If opFound Then
-            itemLabel.Text = Join(a, Chr(&H1E))
+            itemLabel.Text = Join(a, RS)
 
         Else
-            itemLabel.Text &= Chr(&H1E) & optionsLabel.Text
+            itemLabel.Text &= RS & optionsLabel.Text
 
         End If
 
@@ -320,7 +320,7 @@ T2:
 
         End If
 
-        a = Split(itemLabel.Text, Chr(&H1E))
+        a = Split(itemLabel.Text, RS)
 
         For _currentIndex2 = 1 To UBound(a)
 
@@ -332,10 +332,10 @@ T2:
         Next _currentIndex2
 
         If scenarioFound = True Then
-            itemLabel.Text = Join(a, Chr(&H1E))
+            itemLabel.Text = Join(a, RS)
 
         Else
-            itemLabel.Text &= Chr(&H1E) & scenarioLabel.Text
+            itemLabel.Text &= RS & scenarioLabel.Text
 
         End If
 
@@ -371,7 +371,7 @@ T2:
         If InStr(e_name, "Scenario", CompareMethod.Text) > 0 Then
 
             'parse item label
-            a = Split(itemLabel.Text, Chr(&H1E))
+            a = Split(itemLabel.Text, RS)
 
             s1 = a(0)
             For _currentIndex2 = 1 To UBound(a)
@@ -379,7 +379,7 @@ T2:
                 If InStr(a(_currentIndex2), "Scenario") > 0 Then
                     a(_currentIndex2) = ""
                 Else
-                    s1 &= Chr(&H1E) & a(_currentIndex2)
+                    s1 &= RS & a(_currentIndex2)
                 End If
 
             Next _currentIndex2

@@ -250,7 +250,7 @@ Partial Public Class Form1
     End Function
 
     ''' <summary>
-    ''' Compresses each box and joins the results with ChrW(30), the record-separator character.
+    ''' Compresses each box and joins the results with RS, the record-separator character.
     ''' rtfs must hold at least one box, because rtfs(0) is always read.
     ''' </summary>
     Public Overloads Function getTextCRTF(rtfs() As RichTextBox) As String
@@ -261,7 +261,7 @@ Partial Public Class Form1
         myText = RTFCompress(rtfs(0).Rtf)
         For i = 1 To UBound(rtfs)
 
-            myText = myText & ChrW(30) & RTFCompress(rtfs(i).Rtf)
+            myText = myText & RS & RTFCompress(rtfs(i).Rtf)
 
         Next i
         getTextCRTF = myText
@@ -278,7 +278,7 @@ Partial Public Class Form1
         myText = rtfs(0).Text
         For i = 1 To UBound(rtfs)
 
-            myText = myText & ChrW(30) & rtfs(i).Text
+            myText = myText & RS & rtfs(i).Text
 
         Next i
         getText = myText

@@ -339,16 +339,16 @@ Partial Public Class Form1
                         ElseIf genericTypeID = aType Then
                             ATypeParamCombo.SelectedIndex = typeParameter - 3
                         End If
-                        ' A nonzero scenario ID is appended to the label after a ChrW(30)
+                        ' A nonzero scenario ID is appended to the label after an RS
                         ' separator and makes the scenario read-only. The ID field must be
                         ' numeric, because Int on an empty field goes to the error handler.
                         If Int(Trim(sParams(4))) > 0 Then
-                            itemLabel.Text &= ChrW(30) & " Scenario ID: " & sParams(4)
+                            itemLabel.Text &= RS & " Scenario ID: " & sParams(4)
                             ATypeScenarioRTF.ReadOnly = True
                         End If
                         ATypeScenarioRTF.Rtf = setScenarioCRTF(sParams(6))
                         If Int(Trim(sParams(5))) > 0 Then
-                            itemLabel.Text &= ChrW(30) & " OptionsID:" & sParams(5)
+                            itemLabel.Text &= RS & " OptionsID:" & sParams(5)
                             For j = 0 To UBound(AtypeOptionsRTFs)
                                 AtypeOptionsRTFs(j).ReadOnly = True
                             Next
@@ -385,12 +385,12 @@ Partial Public Class Form1
                     Case gRType, gRPickN ' RtypeA
                         setTabDetails()
                         If Int(Trim(sParams(4))) > 0 Then
-                            itemLabel.Text &= ChrW(30) & " Scenario ID: " & sParams(4)
+                            itemLabel.Text &= RS & " Scenario ID: " & sParams(4)
                             RTypeScenarioRTF.ReadOnly = True
                         End If
                         RTypeScenarioRTF.Rtf = setScenarioCRTF(sParams(6))
                         If Int(Trim(sParams(5))) > 0 Then
-                            itemLabel.Text &= ChrW(30) & " OptionsID:" & sParams(5)
+                            itemLabel.Text &= RS & " OptionsID:" & sParams(5)
                             RTypeOptionsLabel.Text = "Options ID: " & sParams(5)
                             For j = 0 To UBound(RtypeOptionsRTFs)
                                 RtypeOptionsRTFs(j).ReadOnly = True
