@@ -1,9 +1,3 @@
-Imports Microsoft.Web.WebView2.Core
-Imports System.Net.Mail
-Imports System.ComponentModel
-Imports System.Net.Mime.MediaTypeNames
-
-
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
@@ -316,7 +310,6 @@ Partial Public Class Form1
                 mark = True
                 s1 = Mid(photoStr, 1, i - 1)
                 s2 = Mid(photoStr, j + 1)
-                photoStr = s1 & "\objw4799\obj6399{\" & s2
                 photoStr = s1 & "\pict\wmetafile8\picw4799\pich6399\picwgoal4799\pichgoal6399 " & s2
             End If
 

@@ -1,11 +1,3 @@
-Imports Microsoft.Web.WebView2.Core
-Imports System.IO.Compression
-Imports System.Net.Mail
-Imports Microsoft.Web.WebView2.WinForms
-Imports System.Runtime.InteropServices.JavaScript.JSType
-Imports System.Security.Cryptography
-
-
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
@@ -41,7 +33,7 @@ Partial Public Class Form1
         AddHandler WebView21.WebMessageReceived, AddressOf OnWebMessageReceived
         otherinit()
 
-        Dim fontToUse = New Font("Times New Roman", Int(defaultFontSize), FontStyle.Regular)
+        Dim fontToUse As Font
         Dim rchTexts() As RichTextBox = {scenarioRTF, scenariobgRTF, scenarioRTF, ATypeScenarioRTF, ATypeQuestionRTF, ATypeFBRTF, ATypeBGRTF, RTypeScenarioRTF, RTypeQuestionRTF, RTypeFBRTF, RTypeBGRTF,
             EssayScenarioRTF, EssayQuestionRTF, EssayAnswerRTF, EssayBGRTF, EssayFBRTF, optionsQuestionrtf, optionsBgrtf, optionsIntroRTF, optionsRTF1, optionsRTF2, optionsRTF3,
             optionsRTF4, optionsRTF5, ATypeOptionsIntroRTF, ATypeOptionsRTF1, ATypeOptionsRTF2, RTypeOptionsIntroRTF, RTypeOptionsRTF1, RTypeOptionsRTF2, RTypeOptionsRTF3, RTypeOptionsRTF4, RTypeOptionsRTF5, studAnswerRTF, templateRTF, templateBGRTF}

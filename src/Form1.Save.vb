@@ -1,10 +1,3 @@
-Imports System.ComponentModel.Design
-Imports Microsoft.Web.WebView2.WinForms
-Imports Microsoft.Web.WebView2.Core
-Imports System.Net.Mail
-Imports System.Configuration
-Imports System.Drawing.Printing
-
 Partial Public Class Form1
     Inherits Form
 
@@ -121,7 +114,6 @@ Partial Public Class Form1
                 scriptStrArray(1) = getTextCRTF(templateBGRTF)
                 scriptStrArray(2) = templateRTF.Text
                 scriptStrArray(3) = templateBGRTF.Text
-                catScript = Split(itemLabel.Text, ":")
                 scriptStrArray(2) = Replace(Replace(Replace(scriptStrArray(2), RS, " "), DQ, ""), SQ, " ")
                 scriptStrArray(3) = Replace(Replace(Replace(scriptStrArray(3), RS, " "), DQ, ""), SQ, " ")
                 catScript = Split(itemLabel.Text, ":")

@@ -1,7 +1,3 @@
-Imports System.IO.Compression
-
-Imports Microsoft.Web.WebView2.WinForms
-
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
@@ -239,9 +235,7 @@ Partial Public Class Form1
     End Function
 
     Public Overloads Function getTextCRTF() As String
-        Dim myText As String
-        myText = RTFCompress(RtfBoxes(0).Rtf)
-        getTextCRTF = myText
+        getTextCRTF = RTFCompress(RtfBoxes(0).Rtf)
 
     End Function
     Public Overloads Function getTextCRTF(rtf As RichTextBox) As String

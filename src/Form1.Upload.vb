@@ -1,5 +1,3 @@
-Imports System.Drawing.Printing
-Imports Microsoft.Web.WebView2.Core
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
@@ -67,12 +65,11 @@ Partial Public Class Form1
         ' All three fields must be written before the button is clicked, so the click sends the
         ' new values.
         Await Task.WhenAll(tasks(0), tasks(1), tasks(2))
-        cmd = "bufferForm.updateB.click();"
         Await WebView21.CoreWebView2.ExecuteScriptAsync(cmd)
     End Sub
     Private Async Sub uploadCurrentAnswer()
 
-        Dim ansLength As Integer = "0"
+        Dim ansLength As Integer = 0
         Dim NamePart(), valuePart(), elementId() As String
         ReDim NamePart(1), valuePart(1), elementId(1)
 

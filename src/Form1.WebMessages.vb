@@ -1,13 +1,4 @@
-Imports System.Threading.Thread
-Imports System.Drawing.Printing
-Imports System.Runtime.InteropServices
-Imports System.Net.Mail
-Imports System.Net.NetworkInformation
-Imports Microsoft.Web.WebView2.WinForms
 Imports Microsoft.Web.WebView2.Core
-Imports SharedOP_common
-Imports SharedOP_common.SharedRoutines_Common
-Imports SBTRtfEditor
 
 
 Partial Public Class Form1

@@ -1,8 +1,3 @@
-Imports System.Net.Mail
-Imports System.Net.WebRequestMethods
-Imports System.Numerics
-Imports System.IO.Compression
-
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form

@@ -112,7 +112,6 @@ doNothing:
 
     End Sub
     Sub resetFormat(ByVal rtf As RichTextBox)
-        Dim sizex As Short
         rtf.SelectionFont = New Font("Courier New", Int(defaultFontSize), FontStyle.Regular)
         ' The selection ends with the box's own base font, black text and no raised or lowered
         ' offset.
@@ -161,7 +160,6 @@ skip:
     Sub find(ByRef rtf As RichTextBox)
 
 
-        Dim rtfx As RichTextBox
         MessageBox.Show(rtf.Find("t", 0, 40, RichTextBoxFinds.MatchCase).ToString)
     End Sub
     Sub cut(ByRef rtf As RichTextBox)

@@ -1,7 +1,4 @@
 Imports System.IO
-Imports System.Net.Sockets
-
-Imports Microsoft.VisualBasic.ApplicationServices
 
 Public Class loginForm
     Dim key As String = "YOUR_KEY_HERE"

@@ -83,7 +83,7 @@ Module sRTFModule1
 
         ' Validate the input string
         If strInput Is Nothing Then strInput = ""
-        varByte = Encoding.UTF8.GetBytes(CStr(strInput))
+        varByte = Encoding.UTF8.GetBytes(strInput)
         memInput = New MemoryStream(varByte)
         memInput.Position = 0
 
@@ -155,16 +155,12 @@ Module sRTFModule1
         Dim fontXtra As Integer
         Dim fontMissing As Integer
         Dim fontsEnd As Integer
-        Dim fontCount As Integer
         Dim colorStart As Integer
         Dim colorEnd As Integer
         Dim fields2() As String
         Dim colorKey As Integer
         Dim trueColorFound As Boolean
         Dim trueColor As Integer
-        Dim colorx() As String
-        Dim k As Integer
-        Dim k2 As Integer
 
         If decompress = 1 Then
             decodeString = RTFDecompress(stringx)
