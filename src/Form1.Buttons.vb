@@ -1,10 +1,6 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region "types"
-
-#End Region
-
 #Region "vButton"
 
     Private Sub gotoButton_Click(sender As Object, e As EventArgs) Handles gotoButton.Click

@@ -64,7 +64,6 @@ Partial Public Class Form1
                 typeArray(6) = "oTypeParameter"
                 typeArray(7) = "postAction2"
                 typeArray(8) = "noleadIn"
-                'repetitive: write comprRTF
                 scriptStrArray(0) = getTextCRTF(OptionsRTFs)
                 scriptStrArray(1) = getTextCRTF(optionsQuestionrtf)
                 scriptStrArray(2) = getTextCRTF(optionsBgrtf)
@@ -144,7 +143,6 @@ Partial Public Class Form1
                 ' previous save's answers would leak into this one.
                 correctAnswer = ""
                 optionsAnswerPText = ""
-                'repetivtive: write following
                 typeArray(0) = "scenarioText"
                 typeArray(1) = "optionsText"
                 typeArray(2) = "questionText"

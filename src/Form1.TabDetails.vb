@@ -1,12 +1,6 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    'Required by the Windows Form Designer
-
-    'answer type values
-
-    'working variables
-
     ''' <summary>
     ''' Rebuilds the tabs and option controls for genericTypeID. typeParameter must already hold the
     ''' option count, because the combo selection and the answer letters are derived from it.
