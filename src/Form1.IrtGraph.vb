@@ -58,7 +58,7 @@ Err_Hand:
     End Sub
 
     Private Sub removePicButton_Click(sender As Object, e As EventArgs) Handles removePicButton.Click
-        pictureRTF.TEXT = ""
+        pictureRTF.Text = ""
     End Sub
 
     Private Sub resizeButton_Click(sender As Object, e As EventArgs)
@@ -87,11 +87,11 @@ Err_Hand:
     Private Sub sortCmd_Click(sender As Object, e As EventArgs) Handles sortCmd.Click, AtypeSortButton.Click, RtypeSortButton.Click
         ' The list to sort is chosen by matching the sender's Name against the three sort buttons.
         Select Case sender.name
-            Case sortCmd.name
+            Case sortCmd.Name
                 RtfBoxes = OptionsRTFs
-            Case AtypeSortButton.name
+            Case AtypeSortButton.Name
                 RtfBoxes = AtypeOptionsRTFs
-            Case RtypeSortButton.name
+            Case RtypeSortButton.Name
                 RtfBoxes = RtypeOptionsRTFs
         End Select
         generalSortOptions(RtfBoxes)
@@ -303,13 +303,13 @@ Err_Hand:
                 Case 0
                     ' graphType must be 1, 2 or 3 to pick a name, because modelNames(0) is never
                     ' set.
-                    graphTypeLabel1.TEXT = modelNames(graphType)
+                    graphTypeLabel1.Text = modelNames(graphType)
                 Case 1
                     graphLabel2.Visible = True
-                    graphLabel2.TEXT = modelNames(graphType)
+                    graphLabel2.Text = modelNames(graphType)
                 Case 2
                     graphLabel3.Visible = True
-                    graphLabel3.TEXT = modelNames(graphType)
+                    graphLabel3.Text = modelNames(graphType)
             End Select
 
             'Increase x from left to right to generate the probabilities to generate the curve data
@@ -350,13 +350,13 @@ Err_Hand:
 
             'Label the item
             itemLabels(index).Visible = True
-            itemLabels(index).TEXT = "ItemID:" & id & " (" & notu & ")"
+            itemLabels(index).Text = "ItemID:" & id & " (" & notu & ")"
             If graphType = 3 Then
-                itemLabels(index).TEXT = itemLabels(index).TEXT & " Difficulty=" & a & "; Discrimination=" & b & "; Guess=" & c
+                itemLabels(index).Text = itemLabels(index).Text & " Difficulty=" & a & "; Discrimination=" & b & "; Guess=" & c
             ElseIf graphType = 2 Then
-                itemLabels(index).TEXT = itemLabels(index).TEXT & " Difficulty=" & a & "; Discrimination=" & b
+                itemLabels(index).Text = itemLabels(index).Text & " Difficulty=" & a & "; Discrimination=" & b
             Else
-                itemLabels(index).TEXT = itemLabels(index).TEXT & " Difficulty=" & a
+                itemLabels(index).Text = itemLabels(index).Text & " Difficulty=" & a
             End If
 
             nextIndex += 1

@@ -195,11 +195,11 @@ Partial Public Class Form1
                     importOptions.Visible = True
 
                     For j = 0 To sOptionsArray.Count - 1
-                        OptionsRTFs(j).readOnly = True
+                        OptionsRTFs(j).ReadOnly = True
                     Next
                     ' In these modes field 5 must be numeric. A zero locks the question box.
                     If Int(multiParam(5)) = 0 Then
-                        optionsQuestionrtf.readOnly = True
+                        optionsQuestionrtf.ReadOnly = True
                     End If
                     If programLabel.Text = "inputItem" Then
                         optionsLabel.Text = multiParam(0)
@@ -207,9 +207,9 @@ Partial Public Class Form1
                 End If
                 If programLabel.Text = "searchOptions" Then
                     For j = 0 To sOptionsArray.Count - 1
-                        OptionsRTFs(j).readOnly = True
+                        OptionsRTFs(j).ReadOnly = True
                     Next
-                    optionsQuestionrtf.readOnly = True
+                    optionsQuestionrtf.ReadOnly = True
                 End If
 
             Case "displayTemplate_JS"
