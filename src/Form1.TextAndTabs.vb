@@ -120,7 +120,7 @@ Partial Public Class Form1
                 End While
 
                 maxHeight = maxHeight * 0.035
-                endString = "\up" & CStr(maxHeight) & " "
+                endString = "\up" & maxHeight & " "
 
                 textStart = "\up0"
                 If maxHeight > 20 Then

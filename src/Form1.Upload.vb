@@ -35,7 +35,7 @@ Partial Public Class Form1
         ' The text after the colon in the item label is the item number. When that text is empty,
         ' nothing is stored and the existing arrays are sent unchanged.
         If Len(itemParts(1)) > 0 Then
-            itemIndex = CInt(Int(itemParts(1)))
+            itemIndex = Int(itemParts(1))
             essayAnswers(itemIndex) = sRTFModule1.RTFCompress(studAnswerRTF.Rtf)
             ' Stored length counts trimmed text, so spaces at the ends do not count.
             essayAnswerLengths(itemIndex) = Len(Trim(studAnswerRTF.Text))

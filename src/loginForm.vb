@@ -119,7 +119,7 @@ Public Class loginForm
         End If
     End Sub
 
-    Private Sub adminPassword_KeyDown(sender As Object, e As KeyEventArgs) Handles adminPasswordText.KeyDown
+    Private Sub adminPasswordText_KeyDown(sender As Object, e As KeyEventArgs) Handles adminPasswordText.KeyDown
         If e.KeyCode = Keys.Enter Then
             adminLoginButton.PerformClick()
         End If
